@@ -34,13 +34,15 @@ Public Class KontoplanF
 
         Gnamn.Text = MDlib.Firmanamn
         Dim i As Integer = 0
+        ' Set before the list is filled, so rakidCB_SelectedIndexChanged does not load the accounts
+        ' a second time on top of the load below.
+        rakidCB.Text = MDlib.rakenskapID
         ' Stops at the first entry of length 1 or less; Getrakid ends the list with a single space
         ' for this.
         While Len(MDlib.rid(i)) > 1
             rakidCB.Items.Add(MDlib.rid(i))
             i = i + 1
         End While
-        rakidCB.Text = MDlib.rakenskapID
 
         ' The grid is bound to the DefaultView, not the table; rakidCB_SelectedIndexChanged and
         ' DataGridView1_UserDeletedRow reach the table through that view.
@@ -55,15 +57,16 @@ Public Class KontoplanF
         ' Columns are addressed by position throughout this form: 0 client id, 1 fiscal year and 2
         ' timestamp are filled by UserAddedRow, 3 is the account number, 4 the name, 5 the group
         ' and 9 the opening balance. A change in the kontoplan column order shifts all of these.
-        DataGridView1.Columns(0).Width = 0
-        DataGridView1.Columns(1).Width = 0
-        DataGridView1.Columns(2).Width = 0
+        ' 5 is the smallest width a column takes (MinimumWidth): .NET Framework raised 0 to it, Mono throws.
+        DataGridView1.Columns(0).Width = 5
+        DataGridView1.Columns(1).Width = 5
+        DataGridView1.Columns(2).Width = 5
         DataGridView1.Columns(3).Width = 60
         DataGridView1.Columns(4).Width = 200
         DataGridView1.Columns(5).Width = 200
-        DataGridView1.Columns(6).Width = 0
-        DataGridView1.Columns(7).Width = 0
-        DataGridView1.Columns(8).Width = 0
+        DataGridView1.Columns(6).Width = 5
+        DataGridView1.Columns(7).Width = 5
+        DataGridView1.Columns(8).Width = 5
         DataGridView1.Columns(9).Width = 100
 
         DataGridView1.Columns(9).DefaultCellStyle.Format = "n2"
@@ -171,7 +174,9 @@ Public Class KontoplanF
         ' text, is below "3000"; this assumes rows in kontonummer order with four-digit numbers.
         ' For example "2999" is summed and "3010" ends the loop. A balance account typed into the
         ' new row at the bottom is not counted until the list is reloaded in order.
-        While MDlib.nullhantering(DataGridView1.Rows(x).Cells(3).Value, "S") < "3000"
+        ' Also stops at the last row: past it On Error Resume Next ran the loop body forever when
+        ' no account from 3000 up was listed.
+        While x < DataGridView1.RowCount AndAlso MDlib.nullhantering(DataGridView1.Rows(x).Cells(3).Value, "S") < "3000"
             summa = summa + MDlib.nullhantering(DataGridView1.Rows(x).Cells(9).Value, "T")
             x = x + 1
         End While

@@ -45,18 +45,19 @@ Public Class LevSokF
 
         ' Columns are taken by position from "Select *", so this needs at least 14 columns in
         ' Levreg's own order.
-        DataGridView1.Columns(0).Width = 0
+        ' 5 is the smallest width a column takes (MinimumWidth): .NET Framework raised 0 to it, Mono throws.
+        DataGridView1.Columns(0).Width = 5
         DataGridView1.Columns(1).Width = 100  'levnr
         DataGridView1.Columns(2).Width = 250  'levnamn
-        DataGridView1.Columns(3).Width = 0
-        DataGridView1.Columns(4).Width = 0
-        DataGridView1.Columns(5).Width = 0
+        DataGridView1.Columns(3).Width = 5
+        DataGridView1.Columns(4).Width = 5
+        DataGridView1.Columns(5).Width = 5
         DataGridView1.Columns(6).Width = 120
-        DataGridView1.Columns(7).Width = 0
-        DataGridView1.Columns(8).Width = 0
-        DataGridView1.Columns(9).Width = 0
+        DataGridView1.Columns(7).Width = 5
+        DataGridView1.Columns(8).Width = 5
+        DataGridView1.Columns(9).Width = 5
         DataGridView1.Columns(10).Width = 100
-        DataGridView1.Columns(11).Width = 0
+        DataGridView1.Columns(11).Width = 5
         DataGridView1.Columns(12).Width = 80
         DataGridView1.Columns(13).Width = 80
       

@@ -1,0 +1,129 @@
+Imports System.Data.Odbc
+
+''' <summary>
+''' Values and helpers shared by every form. The start values are set by Sub Main from the start
+''' settings file; ReadClientfil fills the client file's values.
+''' </summary>
+Public Module MDlib
+    Public Prognamn As String = "ZENMEVAN"
+    Public vernr As String = "1.0"
+    Public today As String = Now.ToString("yyyy-MM-dd")
+    Public KlientID, Firmanamn, odbcsourcer, databasnamn, odbclosen, rakenskapID, specialversion As String
+    Public sokvag As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(IO.Path.DirectorySeparatorChar) & IO.Path.DirectorySeparatorChar
+    Public rid(30) As String
+    Public yearbegin, yearend, RKontonamn As String
+    Public menuversion, invoicepr, standardpr, packpr, deliverypr, billpr, pdfpr, postpr, paminpr, lonbeskpr, telefaxpr,
+        bestpr, timecardpr, defaultref, defaultDoc, stationtype, calbok, kvittorems, startutsk, fraktsedpr, kolliadrpr,
+        farliggodspr, stdmoms, kunddokmapp, levdokmapp, offertpr, stationsid, losen, PersonligID, tid, spar As String
+
+    Public LargeFontB As New Font("Arial", 14, FontStyle.Bold)
+    Public SmallFontB As New Font("Arial", 9, FontStyle.Bold)
+    Public SmallFontR As New Font("Arial", 9, FontStyle.Regular)
+    ''' <summary>The brush that DrawString takes, despite its name.</summary>
+    Public BlackFont As Brush = Brushes.Black
+    Public blackPen As New Pen(Color.Black, 1)
+
+    ''' <summary>The supplier that getleverantor found, for DagbokF.Skrivatillform.</summary>
+    Friend levnr, levnamn As String
+    Private senastetimestamp As String = ""
+
+    Private Function Anslutning() As OdbcConnection
+        Dim conn As New OdbcConnection("DSN=" & odbcsourcer & "; Database=" & databasnamn & ";Uid=v2000;Pwd=" & odbclosen)
+        conn.Open()
+        Return conn
+    End Function
+
+    ''' <summary>"S": "" for Nothing or DBNull, else the value as text. "T": 0 for Nothing, DBNull or
+    ''' empty text, else the value as a number.</summary>
+    Public Function nullhantering(ByVal varde As Object, ByVal typ As String)
+        If typ = "T" Then
+            If varde Is Nothing OrElse IsDBNull(varde) OrElse varde.ToString() = "" Then Return 0
+            Return CDbl(varde)
+        End If
+        If varde Is Nothing OrElse IsDBNull(varde) Then Return ""
+        Return varde.ToString()
+    End Function
+
+    Public Function BLANKBORT(ByVal s As String)
+        Return Trim(s)
+    End Function
+
+    Public Function avrund100(ByVal x As Double)
+        Return Math.Round(x, 2, MidpointRounding.AwayFromZero)
+    End Function
+
+    ''' <summary>A time stamp text that sorts in time order; two calls never give the same text.</summary>
+    Public Function gettimestamp()
+        Dim s As String = Now.ToString("yyyyMMddHHmmssfffffff")
+        If s <= senastetimestamp Then s = (CDec(senastetimestamp) + 1).ToString()
+        senastetimestamp = s
+        Return s
+    End Function
+
+    Public Function kommatillpunkt(ByVal s As String)
+        Return Replace(s, ",", ".")
+    End Function
+
+    ''' <summary>The amount text padded in front, so amounts end in line.</summary>
+    Public Function rightpad(ByVal s As String)
+        Return s.PadLeft(16)
+    End Function
+
+    ''' <summary>"Ogilltig" when s is not a valid yyyy-mm-dd date, "OK" otherwise.</summary>
+    Public Function datumkoll(ByVal s As String)
+        Dim d As Date
+        If Date.TryParseExact(s, "yyyy-MM-dd", Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, d) Then Return "OK"
+        Return "Ogilltig"
+    End Function
+
+    ''' <summary>"Kolla": Next1 of the client's number series serienamn, unchanged; yearbegin and
+    ''' yearend from its Senast2. A missing series gives 0 and empty dates.</summary>
+    Public Function getnummer(ByVal typ As String, ByVal serienamn As String)
+        Dim nummer As Long = 0
+        yearbegin = ""
+        yearend = ""
+        Using conn As OdbcConnection = Anslutning()
+            Dim cmd As New OdbcCommand("SELECT next1, senast2 FROM nummerserier WHERE clientid = ? AND serienamn = ?", conn)
+            cmd.Parameters.AddWithValue("clientid", KlientID & "")
+            cmd.Parameters.AddWithValue("serienamn", serienamn & "")
+            Dim dr As OdbcDataReader = cmd.ExecuteReader()
+            If dr.Read() Then
+                nummer = nullhantering(dr("next1"), "T")
+                Dim datum() As String = Split(nullhantering(dr("senast2"), "S") & " ", " ")
+                yearbegin = datum(0)
+                yearend = datum(1)
+            End If
+        End Using
+        Return nummer
+    End Function
+
+    ''' <summary>Sets RKontonamn to the name of the account in the current client's fiscal year, ""
+    ''' when there is none, and returns it.</summary>
+    Public Function getkontot(ByVal kontonummer As String)
+        Using conn As OdbcConnection = Anslutning()
+            Dim cmd As New OdbcCommand("SELECT kontonamn FROM kontoplan WHERE clientid = ? AND rakenskapid = ? AND kontonummer = ?", conn)
+            cmd.Parameters.AddWithValue("clientid", KlientID & "")
+            cmd.Parameters.AddWithValue("rakenskapid", rakenskapID & "")
+            cmd.Parameters.AddWithValue("kontonummer", kontonummer & "")
+            RKontonamn = nullhantering(cmd.ExecuteScalar(), "S")
+        End Using
+        Return RKontonamn
+    End Function
+
+    ''' <summary>"LikaNamn": finds the supplier whose levnamn is DagbokF.TextTB's text and keeps it for
+    ''' DagbokF.Skrivatillform; returns its levnamn, "" when there is none.</summary>
+    Public Function getleverantor(ByVal typ As String)
+        levnr = ""
+        levnamn = ""
+        Using conn As OdbcConnection = Anslutning()
+            Dim cmd As New OdbcCommand("SELECT levnr, levnamn FROM levreg WHERE levnamn = ?", conn)
+            cmd.Parameters.AddWithValue("levnamn", DagbokF.TextTB.Text)
+            Dim dr As OdbcDataReader = cmd.ExecuteReader()
+            If dr.Read() Then
+                levnr = nullhantering(dr("levnr"), "S")
+                levnamn = nullhantering(dr("levnamn"), "S")
+            End If
+        End Using
+        Return levnamn
+    End Function
+End Module
