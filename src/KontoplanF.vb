@@ -136,7 +136,10 @@ Public Class KontoplanF
         dtAdapter.SelectCommand = objCmd
         ' Fill adds rows to the table already held in ds, so callers clear its rows before
         ' reloading.
+        ' Mono's grid shows no row that Fill adds while the grid's own new row is pending.
+        DataGridView1.AllowUserToAddRows = False
         dtAdapter.Fill(ds)
+        DataGridView1.AllowUserToAddRows = True
         Return ds
     End Function
     Private Sub Spara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SparaB.Click
@@ -324,6 +327,7 @@ Public Class KontoplanF
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
 
+        MDlib.sidskala(e, PrintDocument1)
         Dim p12Font As Font = New Font("Arial", 12, FontStyle.Regular)
         Dim x As Integer
         Dim i As Integer

@@ -129,7 +129,10 @@ Public Class LevSokF
 
         ' Fill adds rows to the same ds table each time, so callers must clear it first or rows
         ' are repeated.
+        ' Mono's grid shows no row that Fill adds while the grid's own new row is pending.
+        DataGridView1.AllowUserToAddRows = False
         dtAdapter.Fill(ds)
+        DataGridView1.AllowUserToAddRows = True
         Return ds
     End Function
 

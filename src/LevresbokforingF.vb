@@ -97,6 +97,7 @@ Public Class LevresbokforingF
         Dim top As Integer
         Dim summa As Double
         Dim Arial10 As New Font("Arial", 12, FontStyle.Regular)
+        sidskala(e, PrintDocument1)
         top = e.MarginBounds.Top
         Dim fmt As New StringFormat
         ' kstart, sats and ssats keep their values across calls and across print runs, because

@@ -23,6 +23,12 @@ Public Module MDlib
     Public BlackFont As Brush = Brushes.Black
     Public blackPen As New Pen(Color.Black, 1)
 
+    ''' <summary>Mono draws a printer's page in points where .NET draws it in hundredths of an inch, as
+    ''' the forms place their text; this scales Mono's printed page (not its preview) to match.</summary>
+    Public Sub sidskala(ByVal e As Printing.PrintPageEventArgs, ByVal doc As Printing.PrintDocument)
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not doc.PrintController.IsPreview Then e.Graphics.ScaleTransform(0.72, 0.72)
+    End Sub
+
     ''' <summary>The supplier that getleverantor found, for DagbokF.Skrivatillform.</summary>
     Friend levnr, levnamn As String
     Private senastetimestamp As String = ""

@@ -1,0 +1,37 @@
+Public Class LevSokTest
+    Implements IDisposable
+
+    Public Sub New()
+        Borja()
+        Sql("INSERT INTO levreg (levnr, levnamn, levgrupp, levtyp) VALUES ('T801', 'Testlev Alfa', 'TGA', 'TTA'), ('T802', 'Testlev Beta', 'TGB', 'TTB')")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Sql("DELETE FROM levreg WHERE levnr LIKE 'T8%'")
+        Borja()
+    End Sub
+
+    <Fact>
+    Public Sub SokerPaVarjeNyckelSpararOchKlickLanderIDagbok()
+        Dim l As New LevSokF()
+        l.Show()
+        For Each fall In {(l.LevNamnRB, "Testlev B"), (l.LevnrRB, "T802"), (l.LeverantörGruppRB, "TGB"), (l.LevTypRB, "TTB")}
+            fall.Item1.Checked = True
+            l.Sokbegrepp.Text = fall.Item2
+            Kor(l, "Sokbegrepp_KeyUp", New KeyEventArgs(Keys.Enter))
+            Dim namn = l.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(2).Value).ToList()
+            Assert.Equal({"Testlev Beta"}, namn)
+        Next
+
+        l.DataGridView1.Rows(0).Cells(6).Value = "08-123456"
+        l.BindingContext(l.DataGridView1.DataSource).EndCurrentEdit()
+        Kor(l, "Spara_Click")
+        Assert.Equal("08-123456", Sql("SELECT telefon FROM levreg WHERE levnr = 'T802'"))
+
+        l.DataGridView1.CurrentCell = l.DataGridView1.Rows(0).Cells(2)
+        Kor(l, "DataGridView1_CellClick", New DataGridViewCellEventArgs(2, 0))
+        Dim dagbok As DagbokF = Application.OpenForms.OfType(Of DagbokF)().Single()
+        Assert.Equal("T802 Testlev Beta", dagbok.TextTB.Text)
+        Assert.Same(dagbok.FaktNRTB, dagbok.ActiveControl)
+    End Sub
+End Class
