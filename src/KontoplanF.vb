@@ -319,6 +319,7 @@ Public Class KontoplanF
         Else
 
             PrintDocument1.PrinterSettings.Copies = 1
+            tillskrivaren(PrintDocument1)
             PrintDocument1.Print()
 
         End If

@@ -44,6 +44,7 @@ Public Class LevresbokforingF
             PrintPreviewDialog1.ShowDialog()
         Else
             PrintDocument1.PrinterSettings.Copies = 1
+            tillskrivaren(PrintDocument1)
             PrintDocument1.Print()
         End If
         ' Resets paging so the next preview or print starts again with the account totals page.

@@ -29,6 +29,12 @@ Public Module MDlib
         If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not doc.PrintController.IsPreview Then e.Graphics.ScaleTransform(0.72, 0.72)
     End Sub
 
+    ''' <summary>Mono's preview leaves its own print controller on the document, so a later Print would
+    ''' only draw another preview; this gives the document back to the printer.</summary>
+    Public Sub tillskrivaren(ByVal doc As Printing.PrintDocument)
+        If doc.PrintController.IsPreview Then doc.PrintController = New Printing.StandardPrintController()
+    End Sub
+
     ''' <summary>The supplier that getleverantor found, for DagbokF.Skrivatillform.</summary>
     Friend levnr, levnamn As String
     Private senastetimestamp As String = ""

@@ -45,6 +45,26 @@ Partial Public Class RedrapportF
             i += 1
         End While
         rakidCB.Text = rakenskapID
+        Arsvarden()
+        HBTKontoFromTB.Text = "1910"
+        HBTkontotomTB.Text = "1940"
+
+        'Dessa variabler måste läsas in varje gång man går in för att uppdatera med klient mm.
+        vtimestamp = ""
+        vkonto = ""
+        rkontogruppC = ""
+
+        If specialversion = "Dravimex" Then
+            UtskMalm.Visible = True
+        Else
+            UtskMalm.Visible = False
+        End If
+
+    End Sub
+
+    ''' <summary>Sets what the chosen fiscal year rakenskapID gives: its label, the title, the last voucher
+    ''' number and the default dates.</summary>
+    Private Sub Arsvarden()
         rakL.Text = rakenskapID
         rakenskapID = rakL.Text
 
@@ -73,20 +93,6 @@ Partial Public Class RedrapportF
         MRTomTB.Text = idag
         HBTfromTB.Text = yearbegin
         HBTtomTB.Text = idag
-        HBTKontoFromTB.Text = "1910"
-        HBTkontotomTB.Text = "1940"
-
-        'Dessa variabler måste läsas in varje gång man går in för att uppdatera med klient mm.
-        vtimestamp = ""
-        vkonto = ""
-        rkontogruppC = ""
-
-        If specialversion = "Dravimex" Then
-            UtskMalm.Visible = True
-        Else
-            UtskMalm.Visible = False
-        End If
-
     End Sub
 
     Private Sub UtskriftdagbokB_Click(sender As System.Object, e As System.EventArgs) Handles UtskriftdagbokB.Click
@@ -111,11 +117,219 @@ Partial Public Class RedrapportF
             PrintPreviewDialog1.ShowDialog()
         Else
             PrintDocument1.PrinterSettings.Copies = 1
+            tillskrivaren(PrintDocument1)
             PrintDocument1.Print()
         End If
         ' ShowDialog is modal, so this reset runs only after the preview closes.
         vkonto = ""
     End Sub
 
+
+    Private Sub AvslutaK_Click(sender As Object, e As EventArgs) Handles AvslutaK.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Huvud_Click(sender As Object, e As EventArgs) Handles Huvud.Click
+        GrundinfoF.Show()
+        GrundinfoF.BringToFront()
+    End Sub
+
+    Private Sub BRtomTB_LostFocus(sender As Object, e As EventArgs) Handles BRtomTB.LostFocus
+        If datumkoll(BRtomTB.Text) = "Ogilltig" Then
+            MessageBox.Show("Ogiltig datum")
+            BRtomTB.Focus()
+            BringToFront()
+        End If
+    End Sub
+
+    Private Sub rakidCB_SelectedIndexChanged(sender As Object, e As EventArgs) Handles rakidCB.SelectedIndexChanged
+        rakenskapID = rakidCB.Text
+        Arsvarden()
+    End Sub
+
+    Private Sub DatumOrdRB_CheckedChanged(sender As Object, e As EventArgs) Handles DatumOrdRB.CheckedChanged
+
+    End Sub
+
+    Private Sub HBTKontoFromTB_TextChanged(sender As Object, e As EventArgs) Handles HBTKontoFromTB.TextChanged
+
+    End Sub
+
+    Private Sub HBTfromTB_TextChanged(sender As Object, e As EventArgs) Handles HBTfromTB.TextChanged
+
+    End Sub
+
+    Private Sub RRtomTB_TextChanged(sender As Object, e As EventArgs) Handles RRtomTB.TextChanged
+
+    End Sub
+
+    Private Sub UtskrifthuvudbokB_Click(sender As Object, e As EventArgs) Handles UtskrifthuvudbokB.Click
+        Utskrift("Huvudbok", PrintDocument6)
+    End Sub
+
+    Private Sub UtskrHBT_Click(sender As Object, e As EventArgs) Handles UtskrHBT.Click
+        Utskrift("Huvudbok transaktioner", PrintDocument6)
+    End Sub
+
+    Private Sub UtskMalm_Click(sender As Object, e As EventArgs) Handles UtskMalm.Click
+        Utskrift("Dravimex", PrintDocument6)
+    End Sub
+
+    ''' <summary>Prints doc as UtskriftdagbokB does: to the PDF or the standard printer, with or without
+    ''' preview. The fiscal year's dates are read again first, as other forms move them.</summary>
+    Private Sub Utskrift(ByVal typ As String, ByVal doc As Printing.PrintDocument)
+        utskrifttyp = typ
+        dummy = getnummer("Kolla", "Nästa verifnummer " & rakenskapID)
+        If PDFCB.Checked Then
+            doc.PrinterSettings.PrinterName = pdfpr
+        Else
+            doc.PrinterSettings.PrinterName = standardpr
+        End If
+        If FGCB.CheckState = CheckState.Checked Then
+            PrintPreviewDialog1.WindowState = FormWindowState.Maximized
+            PrintPreviewDialog1.Document = doc
+            PrintPreviewDialog1.ShowDialog()
+        Else
+            doc.PrinterSettings.Copies = 1
+            tillskrivaren(doc)
+            doc.Print()
+        End If
+    End Sub
+
+    Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Skrivsida(e, PrintDocument1, "Dagbok", "Verifikationer " & DBfromTB.Text & " - " & DBTomTB.Text, Dagbokrader())
+    End Sub
+
+    Private Sub PrintDocument6_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument6.PrintPage
+        If utskrifttyp = "Huvudbok" Then
+            Skrivsida(e, PrintDocument6, utskrifttyp, yearbegin & " - " & HBtomTB.Text, Huvudbokrader("0", "9999", yearbegin, HBtomTB.Text))
+        ElseIf utskrifttyp = "Huvudbok transaktioner" Then
+            Skrivsida(e, PrintDocument6, utskrifttyp, HBTfromTB.Text & " - " & HBTtomTB.Text, Huvudbokrader(HBTKontoFromTB.Text, HBTkontotomTB.Text, HBTfromTB.Text, HBTtomTB.Text))
+        Else
+            Skrivsida(e, PrintDocument6, utskrifttyp, HBTfromTB.Text & " - " & HBTtomTB.Text, Dravimexrader())
+        End If
+    End Sub
+
+    ''' <summary>Prints one page: the heading, then the lines from startpunkt on until the foot. A line is
+    ''' its font followed by x positions and texts. The next page goes on where this one stopped; after
+    ''' the last page the state is reset, so the next print starts from the top.</summary>
+    Private Sub Skrivsida(ByVal e As Printing.PrintPageEventArgs, ByVal doc As Printing.PrintDocument, ByVal rubrik As String, ByVal period As String, ByVal rader As List(Of Object()))
+        sidskala(e, doc)
+        pagenr = pagenr + 1
+        y = 8
+        e.Graphics.DrawString(Firmanamn, LargeFontB, BlackFont, 40, y)
+        e.Graphics.DrawString(rubrik, LargeFontB, BlackFont, 480, y)
+        y = y + 22
+        e.Graphics.DrawString("Period: " & period, SmallFontB, BlackFont, 40, y)
+        e.Graphics.DrawString("Datum: " & today, SmallFontR, BlackFont, 480, y)
+        e.Graphics.DrawString("Sida: " & pagenr, SmallFontR, BlackFont, 700, y)
+        y = 60
+        e.Graphics.DrawLine(blackPen, 40, y, 780, y)
+        y = y + 8
+        While startpunkt < rader.Count
+            If y > 1060 Then
+                e.HasMorePages = True
+                Exit Sub
+            End If
+            For x = 1 To rader(startpunkt).Length - 1 Step 2
+                e.Graphics.DrawString(rader(startpunkt)(x + 1), rader(startpunkt)(0), BlackFont, rader(startpunkt)(x), y)
+            Next
+            y = y + 16
+            startpunkt = startpunkt + 1
+        End While
+        e.HasMorePages = False
+        startpunkt = 0
+        pagenr = 0
+    End Sub
+
+    Private Function Belopp(ByVal summa As Double) As String
+        Return rightpad(Format(summa, "##,###,##0.00"))
+    End Function
+
+    ''' <summary>A line of texts (x, text, …) with the amount in the debet column when positive, in the
+    ''' kredit column otherwise.</summary>
+    Private Function Debetkredit(ByVal font As Font, ByVal summa As Double, ByVal ParamArray texter() As Object) As Object()
+        Return New Object() {font}.Concat(texter).Concat({If(summa > 0, 430, 530), Belopp(summa)}).ToArray()
+    End Function
+
+    ''' <summary>The rows of a query with ? parameters on the program's database.</summary>
+    Private Function Hamta(ByVal sql As String, ByVal ParamArray varden() As Object) As DataTable
+        Dim tabell As New DataTable
+        Using connection As New Odbc.OdbcConnection("DSN=" & odbcsourcer & "; Database=" & databasnamn & ";Uid=v2000;Pwd=" & odbclosen)
+            Dim query As New Odbc.OdbcCommand(sql, connection)
+            For Each varde As Object In varden
+                query.Parameters.AddWithValue("?", varde & "")
+            Next
+            Call New Odbc.OdbcDataAdapter(query).Fill(tabell)
+        End Using
+        Return tabell
+    End Function
+
+    ''' <summary>The accounts kontofrom to kontotom of the fiscal year's chart, each with summa, the sum
+    ''' of its rows in dagbok dated datumfrom to datumtom.</summary>
+    Private Function Kontosummor(ByVal kontofrom As String, ByVal kontotom As String, ByVal datumfrom As String, ByVal datumtom As String) As DataTable
+        Return Hamta("SELECT k.*, (SELECT IFNULL(SUM(d.belopp), 0) FROM dagbok d WHERE d.clientid = k.clientid AND d.rakenskapid = k.rakenskapid" &
+                     " AND d.kontonummer = k.kontonummer AND d.datum >= ? AND d.datum <= ?) AS summa FROM kontoplan k" &
+                     " WHERE k.clientid = ? AND k.rakenskapid = ? AND k.kontonummer >= ? AND k.kontonummer <= ? ORDER BY k.kontonummer",
+                     datumfrom, datumtom, KlientID, rakenskapID, kontofrom, kontotom)
+    End Function
+
+    Private Function Dagbokrader() As List(Of Object())
+        Dim rader As New List(Of Object())
+        currentverif = ""
+        dummyc = 0
+        dummyd = 0
+        For Each rad As DataRow In Hamta("SELECT * FROM dagbok WHERE clientid = ? AND rakenskapid = ? AND verifnummer >= ? AND verifnummer <= ? ORDER BY " &
+                                         If(DatumOrdRB.Checked, "datum, ", "") & "verifnummer, id", KlientID, rakenskapID, DBfromTB.Text, DBTomTB.Text).Rows
+            vverifnr = rad("verifnummer").ToString()
+            If vverifnr <> currentverif Then
+                rader.Add({SmallFontB, 40, vverifnr, 90, nullhantering(rad("datum"), "S"), 170, nullhantering(rad("text"), "S")})
+                currentverif = vverifnr
+            End If
+            vkonto = nullhantering(rad("kontonummer"), "S")
+            dummyb = nullhantering(rad("belopp"), "T")
+            If dummyb > 0 Then dummyc = avrund100(dummyc + dummyb) Else dummyd = avrund100(dummyd + dummyb)
+            rader.Add(Debetkredit(SmallFontR, dummyb, 90, vkonto, 150, getkontot(vkonto)))
+        Next
+        rader.Add({SmallFontB, 150, "Summa", 430, Belopp(dummyc), 530, Belopp(dummyd)})
+        Return rader
+    End Function
+
+    ''' <summary>Per account with a balance at datumfrom or a row dated datumfrom to datumtom: that
+    ''' balance, the rows (with the running balance when MedSaldoCB is checked) and the closing balance.</summary>
+    Private Function Huvudbokrader(ByVal kontofrom As String, ByVal kontotom As String, ByVal datumfrom As String, ByVal datumtom As String) As List(Of Object())
+        Dim rader As New List(Of Object())
+        For Each konto As DataRow In Kontosummor(kontofrom, kontotom, "", CDate(datumfrom).AddDays(-1).ToString("yyyy-MM-dd")).Rows
+            currentkonto = konto("kontonummer")
+            senastsaldo = avrund100(nullhantering(konto("ingaendebalans"), "T") + nullhantering(konto("summa"), "T"))
+            Dim transaktioner As DataTable = Hamta("SELECT * FROM dagbok WHERE clientid = ? AND rakenskapid = ? AND kontonummer = ? AND datum >= ? AND datum <= ?" &
+                                                   " ORDER BY datum, verifnummer, id", KlientID, rakenskapID, currentkonto, datumfrom, datumtom)
+            If senastsaldo = 0 And transaktioner.Rows.Count = 0 Then Continue For
+            rader.Add({SmallFontB, 40, currentkonto, 90, getkontot(currentkonto)})
+            rader.Add(Debetkredit(SmallFontR, senastsaldo, 60, "Ingående balans"))
+            For Each rad As DataRow In transaktioner.Rows
+                saldo = nullhantering(rad("belopp"), "T")
+                senastsaldo = avrund100(senastsaldo + saldo)
+                rader.Add(Debetkredit(SmallFontR, saldo, 60, rad("verifnummer").ToString(), 110, nullhantering(rad("datum"), "S"), 190,
+                                      nullhantering(rad("text"), "S"), 630, If(MedSaldoCB.Checked, Belopp(senastsaldo), "")))
+            Next
+            rader.Add(Debetkredit(SmallFontB, senastsaldo, 60, "Utgående balans"))
+        Next
+        Return rader
+    End Function
+
+    ''' <summary>The rows of the accounts and dates of UtskrHBT as one list in date order.</summary>
+    Private Function Dravimexrader() As List(Of Object())
+        Dim rader As New List(Of Object())
+        senastsaldo = 0
+        For Each rad As DataRow In Hamta("SELECT * FROM dagbok WHERE clientid = ? AND rakenskapid = ? AND kontonummer >= ? AND kontonummer <= ? AND datum >= ?" &
+                                         " AND datum <= ? ORDER BY datum, verifnummer, id", KlientID, rakenskapID, HBTKontoFromTB.Text, HBTkontotomTB.Text, HBTfromTB.Text, HBTtomTB.Text).Rows
+            saldo = nullhantering(rad("belopp"), "T")
+            senastsaldo = avrund100(senastsaldo + saldo)
+            rader.Add(Debetkredit(SmallFontR, saldo, 40, nullhantering(rad("datum"), "S"), 110, rad("verifnummer").ToString(), 160, nullhantering(rad("kontonummer"), "S"),
+                                  210, nullhantering(rad("text"), "S"), 630, If(MedSaldoCB.Checked, Belopp(senastsaldo), "")))
+        Next
+        Return rader
+    End Function
 
 End Class
