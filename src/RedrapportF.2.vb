@@ -332,4 +332,152 @@ Partial Public Class RedrapportF
         Return rader
     End Function
 
+    Private Sub UtskriftBRB_Click(sender As Object, e As EventArgs) Handles UtskriftBRB.Click
+        Utskrift("Balansräkning", PrintDocument3)
+    End Sub
+
+    Private Sub UtskriftRRTB_Click(sender As Object, e As EventArgs) Handles UtskriftRRTB.Click
+        Utskrift("Resultaträkning", PrintDocument4)
+    End Sub
+
+    Private Sub UtskriftMRB_Click(sender As Object, e As EventArgs) Handles UtskriftMRB.Click
+        Utskrift("Momsrapport", PrintDocument5)
+    End Sub
+
+    Private Sub ResultatJamB_Click(sender As Object, e As EventArgs) Handles ResultatJamB.Click
+        Utskrift("Resultatjämförelse", PrintDocument2)
+    End Sub
+
+    Private Sub PrintDocument3_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument3.PrintPage
+        Dim rader As New List(Of Object())
+        Dim tillgangar As Double() = Nothing
+        rader.Add({SmallFontB, 380, "Ingående balans", 500, "Förändring", 620, "Utgående balans"})
+        For Each del As String In {"1", "2"}
+            Dim konton As DataTable = Kontosummor(del & "000", del & "999", yearbegin, BRtomTB.Text)
+            Grupper(rader, konton, 3, Function(i)
+                                          KPingaendbalans = nullhantering(konton.Rows(i)("ingaendebalans"), "T")
+                                          KPutgaende = avrund100(KPingaendbalans + nullhantering(konton.Rows(i)("summa"), "T"))
+                                          Return New Double() {KPingaendbalans, avrund100(KPutgaende - KPingaendbalans), KPutgaende}
+                                      End Function)
+            rader.Add(Kolumnrad(SmallFontB, {resultat, resultat2, resultat3}, 3, 40, If(del = "1", "Summa tillgångar", "Summa eget kapital och skulder")))
+            If del = "1" Then tillgangar = {resultat, resultat2, resultat3}
+        Next
+        rader.Add(Kolumnrad(SmallFontB, {avrund100(tillgangar(0) + resultat), avrund100(tillgangar(1) + resultat2), avrund100(tillgangar(2) + resultat3)}, 3, 40, "Beräknat resultat"))
+        Skrivsida(e, PrintDocument3, utskrifttyp, yearbegin & " - " & BRtomTB.Text, rader)
+    End Sub
+
+    Private Sub PrintDocument4_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument4.PrintPage
+        Dim rader As New List(Of Object())
+        Dim konton As DataTable = Kontosummor("3000", "9999", yearbegin, RRtomTB.Text)
+        Grupper(rader, konton, 1, Function(i) New Double() {nullhantering(konton.Rows(i)("summa"), "T")})
+        rader.Add(Kolumnrad(SmallFontB, {resultat}, 1, 40, "Resultat"))
+        Skrivsida(e, PrintDocument4, utskrifttyp, yearbegin & " - " & RRtomTB.Text, rader)
+    End Sub
+
+    Private Sub PrintDocument5_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument5.PrintPage
+        Dim rader As New List(Of Object())
+        Dim konton As DataTable = Kontosummor("2600", "2699", MRFromTB.Text, MRTomTB.Text)
+        Grupper(rader, konton, 1, Function(i) New Double() {nullhantering(konton.Rows(i)("summa"), "T")})
+        rader.Add(Kolumnrad(SmallFontB, {resultat}, 1, 40, If(resultat < 0, "Moms att betala", "Moms att få tillbaka")))
+        Skrivsida(e, PrintDocument5, utskrifttyp, MRFromTB.Text & " - " & MRTomTB.Text, rader)
+    End Sub
+
+    Private Sub PrintDocument2_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
+        Dim rader As New List(Of Object())
+        Dim konton As DataTable = Kontosummor("3000", "9999", "", "")
+        Dim typ As String = If(Kol1PeriodRB.Checked, "Period", "Saldo t.o.m.")
+        Dim kolumner As New List(Of Double()) From {Kolumnvarden(konton, typ, Kol1TB.Text)}
+        Dim rubriker As New List(Of Object) From {SmallFontB, 380, typ}
+        Dim datumrad As New List(Of Object) From {SmallFontB, 380, Kol1TB.Text}
+        If Not Kol2IngetRB.Checked Then
+            typ = If(Kol2SaldoRB.Checked, "Saldo t.o.m.", If(Kol2PeriodRB.Checked, "Period", "Budget t.o.m."))
+            kolumner.Add(Kolumnvarden(konton, typ, Kol2TB.Text))
+            rubriker.AddRange({500, typ})
+            datumrad.AddRange({500, Kol2TB.Text})
+        End If
+        If Kol3DifRB.Checked Then
+            Dim kolumn2 As Double() = If(kolumner.Count > 1, kolumner(1), New Double(konton.Rows.Count - 1) {})
+            kolumner.Add(kolumner(0).Select(Function(v, i) CDbl(avrund100(v - kolumn2(i)))).ToArray())
+            rubriker.AddRange({380 + 120 * (kolumner.Count - 1), "Differens"})
+        ElseIf Not Kol3IngetRB.Checked Then
+            typ = If(Kol3SaldoRB.Checked, "Saldo t.o.m.", "Period")
+            kolumner.Add(Kolumnvarden(konton, typ, Kol3TB.Text))
+            rubriker.AddRange({380 + 120 * (kolumner.Count - 1), typ})
+            datumrad.AddRange({380 + 120 * (kolumner.Count - 1), Kol3TB.Text})
+        End If
+        rader.Add(rubriker.ToArray())
+        rader.Add(datumrad.ToArray())
+        Grupper(rader, konton, kolumner.Count, Function(i) kolumner.Select(Function(k) k(i)).ToArray())
+        rader.Add(Kolumnrad(SmallFontB, {resultat, resultat2, resultat3}, kolumner.Count, 40, "Resultat"))
+        Skrivsida(e, PrintDocument2, utskrifttyp, yearbegin & " - " & Kol1TB.Text, rader)
+    End Sub
+
+    ''' <summary>Per account of konton: its sum from yearbegin to datum ("Saldo t.o.m."), over datum's month
+    ''' ("Period"), or its monthly budgets from the fiscal year's first month to datum's month.</summary>
+    Private Function Kolumnvarden(ByVal konton As DataTable, ByVal typ As String, ByVal datum As String) As Double()
+        Dim summor As DataTable
+        If typ = "Period" Then
+            summor = Kontosummor("3000", "9999", Strings.Left(datum, 7) & "-01", Strings.Left(datum, 7) & "-31")
+        Else
+            summor = Kontosummor("3000", "9999", yearbegin, datum)
+        End If
+        Dim varden(konton.Rows.Count - 1) As Double
+        For i As Integer = 0 To konton.Rows.Count - 1
+            If typ = "Budget t.o.m." Then
+                ' The budget columns janbudget to decbudget are columns 10 to 21 of kontoplan.
+                For m As Integer = 0 To DateDiff(DateInterval.Month, CDate(yearbegin), CDate(Strings.Left(datum, 7) & "-01"))
+                    varden(i) = avrund100(varden(i) + nullhantering(konton.Rows(i)(10 + (Month(CDate(yearbegin)) - 1 + m) Mod 12), "T"))
+                Next
+            Else
+                varden(i) = nullhantering(summor.Rows(i)("summa"), "T")
+            End If
+        Next
+        Return varden
+    End Function
+
+    ''' <summary>The accounts of konton with their antal values, grouped by kontogrupp in account order with
+    ''' a sum under each group; an account whose values are all zero is left out. resultat, resultat2 and
+    ''' resultat3 hold the sums of all.</summary>
+    Private Sub Grupper(ByVal rader As List(Of Object()), ByVal konton As DataTable, ByVal antal As Integer, ByVal varden As Func(Of Integer, Double()))
+        resultat = 0
+        resultat2 = 0
+        resultat3 = 0
+        engang = 0
+        For i As Integer = 0 To konton.Rows.Count - 1
+            Dim v As Double() = varden(i)
+            ReDim Preserve v(2)
+            nollkoll = Math.Abs(v(0)) + Math.Abs(v(1)) + Math.Abs(v(2))
+            If nollkoll = 0 Then Continue For
+            vkonto = konton.Rows(i)("kontonummer")
+            If engang = 0 Or nullhantering(konton.Rows(i)("kontogrupp"), "S") <> rkontogruppC Then
+                If engang = 1 Then rader.Add(Kolumnrad(SmallFontB, {summagrupp, summagrupp2, summagrupp3}, antal, 60, "Summa " & rkontogruppC))
+                rkontogruppC = nullhantering(konton.Rows(i)("kontogrupp"), "S")
+                rader.Add({SmallFontB, 40, rkontogruppC})
+                summagrupp = 0
+                summagrupp2 = 0
+                summagrupp3 = 0
+                engang = 1
+            End If
+            rader.Add(Kolumnrad(SmallFontR, v, antal, 60, vkonto, 110, getkontot(vkonto)))
+            summagrupp = avrund100(summagrupp + v(0))
+            summagrupp2 = avrund100(summagrupp2 + v(1))
+            summagrupp3 = avrund100(summagrupp3 + v(2))
+            resultat = avrund100(resultat + v(0))
+            resultat2 = avrund100(resultat2 + v(1))
+            resultat3 = avrund100(resultat3 + v(2))
+        Next
+        If engang = 1 Then rader.Add(Kolumnrad(SmallFontB, {summagrupp, summagrupp2, summagrupp3}, antal, 60, "Summa " & rkontogruppC))
+        engang = 0
+    End Sub
+
+    ''' <summary>A line of texts (x, text, …) followed by the first antal amounts in the columns.</summary>
+    Private Function Kolumnrad(ByVal font As Font, ByVal varden As Double(), ByVal antal As Integer, ByVal ParamArray texter() As Object) As Object()
+        Dim rad As New List(Of Object) From {font}
+        rad.AddRange(texter)
+        For i As Integer = 0 To antal - 1
+            rad.AddRange({380 + 120 * i, Belopp(varden(i))})
+        Next
+        Return rad.ToArray()
+    End Function
+
 End Class

@@ -17,6 +17,7 @@ Public Class RedrapportTest
     Public Sub Dispose() Implements IDisposable.Dispose
         Sql("DELETE FROM dagbok WHERE verifnummer BETWEEN 700 AND 899")
         Sql("DELETE FROM nummerserier WHERE clientid = '1' AND serienamn LIKE '%2025'")
+        Sql("UPDATE kontoplan SET janbudget = NULL, febbudget = NULL, marsbudget = NULL WHERE kontonummer = '3010'")
         Svara(AddressOf Borja)
     End Sub
 
@@ -121,5 +122,63 @@ Public Class RedrapportTest
                          End Sub)
         Assert.Equal({"Ogiltig datum"}, sett)
         Assert.Same(f.BRtomTB, f.ActiveControl)
+    End Sub
+
+    ''' <summary>Adds a purchase in February and a sale in January with VAT, and budgets for 3010.</summary>
+    Private Sub Momsrader()
+        Sql("INSERT INTO dagbok (clientid, rakenskapid, verifnummer, datum, text, kontonummer, belopp) VALUES " &
+            "('1', '2026', 751, '2026-02-20', 'Inköp', '4010', 400), ('1', '2026', 751, '2026-02-20', 'Inköp', '2640', 100), ('1', '2026', 751, '2026-02-20', 'Inköp', '2440', -500), " &
+            "('1', '2026', 752, '2026-01-20', 'Momsförsäljning', '1930', 1250), ('1', '2026', 752, '2026-01-20', 'Momsförsäljning', '3010', -1000), ('1', '2026', 752, '2026-01-20', 'Momsförsäljning', '2610', -250)")
+        Sql("UPDATE kontoplan SET janbudget = -1000, febbudget = -1000, marsbudget = -1000 WHERE clientid = '1' AND rakenskapid = '2026' AND kontonummer = '3010'")
+    End Sub
+
+    <Fact>
+    Public Sub BalansrakningMedGrupperTillgangarSkulderOchResultat()
+        Momsrader()
+        f.BRtomTB.Text = "2026-02-28"
+        Dim text As String = Utskrift("UtskriftBRB_Click")
+        Assert.Matches("Kassa och bank\s+1910\s+Kassa\s+1 000,00\s+800,00\s+1 800,00\s+1930\s+Företagskonto\s+49 000,00\s+1 250,00\s+50 250,00\s+" &
+                       "Summa Kassa och bank\s+50 000,00\s+2 050,00\s+52 050,00\s+Summa tillgångar\s+50 000,00\s+2 050,00\s+52 050,00", text)
+        Assert.Matches("2610\s+Utgående moms 25 %\s+0,00\s+-250,00\s+-250,00\s+2640.*\s+Summa Moms och särskilda punktskatter\s+0,00\s+-150,00\s+-150,00", text)
+        Assert.Matches("Summa eget kapital och skulder\s+-50 000,00\s+-650,00\s+-50 650,00\s+Beräknat resultat\s+0,00\s+1 400,00\s+1 400,00", text)
+        Assert.DoesNotContain("3010", text)
+    End Sub
+
+    <Fact>
+    Public Sub ResultatrakningUtanNollkonton()
+        Momsrader()
+        f.RRtomTB.Text = "2026-01-31"
+        Dim text As String = Utskrift("UtskriftRRTB_Click")
+        Assert.Matches("3010\s+Försäljning\s+-1 300,00\s+Summa Rörelsens inkomster/intäkter\s+-1 300,00\s+Resultat\s+-1 300,00", text)
+        Assert.DoesNotContain("4010", text)
+    End Sub
+
+    <Fact>
+    Public Sub MomsrapportForPerioden()
+        Momsrader()
+        f.MRFromTB.Text = "2026-01-01"
+        f.MRTomTB.Text = "2026-02-28"
+        Dim text As String = Utskrift("UtskriftMRB_Click")
+        Assert.Matches("2610\s+Utgående moms 25 %\s+-250,00\s+2640\s+Ingående moms\s+100,00\s+Summa Moms och särskilda punktskatter\s+-150,00\s+Moms att betala\s+-150,00", text)
+        Assert.DoesNotContain("2440", text)
+    End Sub
+
+    <Fact>
+    Public Sub ResultatjamforelseIEnTillTreKolumner()
+        Momsrader()
+        f.Kol1TB.Text = "2026-02-28"
+        Assert.Matches("Resultat +-1 400,00\n", Utskrift("ResultatJamB_Click"))
+        f.Kol2BudgetRB.Checked = True
+        f.Kol2TB.Text = "2026-02-28"
+        f.Kol3DifRB.Checked = True
+        Dim text As String = Utskrift("ResultatJamB_Click")
+        Assert.Matches("3010\s+Försäljning\s+-1 800,00\s+-2 000,00\s+200,00\s+Summa[^\n]*\s+[^\n]*\s+4010\s+Inköp varor\s+400,00\s+0,00\s+400,00", text)
+        Assert.Matches("Resultat\s+-1 400,00\s+-2 000,00\s+600,00", text)
+        f.Kol1PeriodRB.Checked = True
+        f.Kol2PeriodRB.Checked = True
+        f.Kol2TB.Text = "2026-01-15"
+        f.Kol3SaldoRB.Checked = True
+        f.Kol3TB.Text = "2026-03-31"
+        Assert.Matches("Resultat\s+-100,00\s+-1 300,00\s+-1 200,00", Utskrift("ResultatJamB_Click"))
     End Sub
 End Class
