@@ -39,7 +39,8 @@ Public Module MDlib
     Friend levnr, levnamn As String
     Private senastetimestamp As String = ""
 
-    Private Function Anslutning() As OdbcConnection
+    ''' <summary>An open connection to the program's database.</summary>
+    Friend Function Anslutning() As OdbcConnection
         Dim conn As New OdbcConnection("DSN=" & odbcsourcer & "; Database=" & databasnamn & ";Uid=v2000;Pwd=" & odbclosen)
         conn.Open()
         Return conn

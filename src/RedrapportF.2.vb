@@ -197,25 +197,30 @@ Partial Public Class RedrapportF
     End Sub
 
     Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Skrivsida(e, PrintDocument1, "Dagbok", "Verifikationer " & DBfromTB.Text & " - " & DBTomTB.Text, Dagbokrader())
+        Skrivsida(e, PrintDocument1, "Dagbok", "Verifikationer " & DBfromTB.Text & " - " & DBTomTB.Text, AddressOf Dagbokrader)
     End Sub
 
     Private Sub PrintDocument6_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument6.PrintPage
         If utskrifttyp = "Huvudbok" Then
-            Skrivsida(e, PrintDocument6, utskrifttyp, yearbegin & " - " & HBtomTB.Text, Huvudbokrader("0", "9999", yearbegin, HBtomTB.Text))
+            Skrivsida(e, PrintDocument6, utskrifttyp, yearbegin & " - " & HBtomTB.Text, Function() Huvudbokrader("0", "9999", yearbegin, HBtomTB.Text))
         ElseIf utskrifttyp = "Huvudbok transaktioner" Then
-            Skrivsida(e, PrintDocument6, utskrifttyp, HBTfromTB.Text & " - " & HBTtomTB.Text, Huvudbokrader(HBTKontoFromTB.Text, HBTkontotomTB.Text, HBTfromTB.Text, HBTtomTB.Text))
+            Skrivsida(e, PrintDocument6, utskrifttyp, HBTfromTB.Text & " - " & HBTtomTB.Text, Function() Huvudbokrader(HBTKontoFromTB.Text, HBTkontotomTB.Text, HBTfromTB.Text, HBTtomTB.Text))
         Else
-            Skrivsida(e, PrintDocument6, utskrifttyp, HBTfromTB.Text & " - " & HBTtomTB.Text, Dravimexrader())
+            Skrivsida(e, PrintDocument6, utskrifttyp, HBTfromTB.Text & " - " & HBTtomTB.Text, AddressOf Dravimexrader)
         End If
     End Sub
 
+    ''' <summary>The lines of the print that is running, built on its first page.</summary>
+    Private utskriftsrader As List(Of Object())
+
     ''' <summary>Prints one page: the heading, then the lines from startpunkt on until the foot. A line is
-    ''' its font followed by x positions and texts. The next page goes on where this one stopped; after
-    ''' the last page the state is reset, so the next print starts from the top.</summary>
-    Private Sub Skrivsida(ByVal e As Printing.PrintPageEventArgs, ByVal doc As Printing.PrintDocument, ByVal rubrik As String, ByVal period As String, ByVal rader As List(Of Object()))
+    ''' its font followed by x positions and texts; bygg makes them on the first page. The next page goes
+    ''' on where this one stopped; after the last page the state is reset, so the next print starts from
+    ''' the top.</summary>
+    Private Sub Skrivsida(ByVal e As Printing.PrintPageEventArgs, ByVal doc As Printing.PrintDocument, ByVal rubrik As String, ByVal period As String, ByVal bygg As Func(Of List(Of Object())))
         sidskala(e, doc)
         pagenr = pagenr + 1
+        If pagenr = 1 Then utskriftsrader = bygg()
         y = 8
         e.Graphics.DrawString(Firmanamn, LargeFontB, BlackFont, 40, y)
         e.Graphics.DrawString(rubrik, LargeFontB, BlackFont, 480, y)
@@ -226,13 +231,13 @@ Partial Public Class RedrapportF
         y = 60
         e.Graphics.DrawLine(blackPen, 40, y, 780, y)
         y = y + 8
-        While startpunkt < rader.Count
+        While startpunkt < utskriftsrader.Count
             If y > 1060 Then
                 e.HasMorePages = True
                 Exit Sub
             End If
-            For x = 1 To rader(startpunkt).Length - 1 Step 2
-                e.Graphics.DrawString(rader(startpunkt)(x + 1), rader(startpunkt)(0), BlackFont, rader(startpunkt)(x), y)
+            For x = 1 To utskriftsrader(startpunkt).Length - 1 Step 2
+                e.Graphics.DrawString(utskriftsrader(startpunkt)(x + 1), utskriftsrader(startpunkt)(0), BlackFont, utskriftsrader(startpunkt)(x), y)
             Next
             y = y + 16
             startpunkt = startpunkt + 1
@@ -255,7 +260,7 @@ Partial Public Class RedrapportF
     ''' <summary>The rows of a query with ? parameters on the program's database.</summary>
     Private Function Hamta(ByVal sql As String, ByVal ParamArray varden() As Object) As DataTable
         Dim tabell As New DataTable
-        Using connection As New Odbc.OdbcConnection("DSN=" & odbcsourcer & "; Database=" & databasnamn & ";Uid=v2000;Pwd=" & odbclosen)
+        Using connection As Odbc.OdbcConnection = Anslutning()
             Dim query As New Odbc.OdbcCommand(sql, connection)
             For Each varde As Object In varden
                 query.Parameters.AddWithValue("?", varde & "")
@@ -349,6 +354,22 @@ Partial Public Class RedrapportF
     End Sub
 
     Private Sub PrintDocument3_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument3.PrintPage
+        Skrivsida(e, PrintDocument3, utskrifttyp, yearbegin & " - " & BRtomTB.Text, AddressOf Balansrader)
+    End Sub
+
+    Private Sub PrintDocument4_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument4.PrintPage
+        Skrivsida(e, PrintDocument4, utskrifttyp, yearbegin & " - " & RRtomTB.Text, AddressOf Resultatrader)
+    End Sub
+
+    Private Sub PrintDocument5_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument5.PrintPage
+        Skrivsida(e, PrintDocument5, utskrifttyp, MRFromTB.Text & " - " & MRTomTB.Text, AddressOf Momsrader)
+    End Sub
+
+    Private Sub PrintDocument2_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
+        Skrivsida(e, PrintDocument2, utskrifttyp, yearbegin & " - " & Kol1TB.Text, AddressOf Jamforelserader)
+    End Sub
+
+    Private Function Balansrader() As List(Of Object())
         Dim rader As New List(Of Object())
         Dim tillgangar As Double() = Nothing
         rader.Add({SmallFontB, 380, "Ingående balans", 500, "Förändring", 620, "Utgående balans"})
@@ -363,26 +384,26 @@ Partial Public Class RedrapportF
             If del = "1" Then tillgangar = {resultat, resultat2, resultat3}
         Next
         rader.Add(Kolumnrad(SmallFontB, {avrund100(tillgangar(0) + resultat), avrund100(tillgangar(1) + resultat2), avrund100(tillgangar(2) + resultat3)}, 3, 40, "Beräknat resultat"))
-        Skrivsida(e, PrintDocument3, utskrifttyp, yearbegin & " - " & BRtomTB.Text, rader)
-    End Sub
+        Return rader
+    End Function
 
-    Private Sub PrintDocument4_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument4.PrintPage
+    Private Function Resultatrader() As List(Of Object())
         Dim rader As New List(Of Object())
         Dim konton As DataTable = Kontosummor("3000", "9999", yearbegin, RRtomTB.Text)
         Grupper(rader, konton, 1, Function(i) New Double() {nullhantering(konton.Rows(i)("summa"), "T")})
         rader.Add(Kolumnrad(SmallFontB, {resultat}, 1, 40, "Resultat"))
-        Skrivsida(e, PrintDocument4, utskrifttyp, yearbegin & " - " & RRtomTB.Text, rader)
-    End Sub
+        Return rader
+    End Function
 
-    Private Sub PrintDocument5_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument5.PrintPage
+    Private Function Momsrader() As List(Of Object())
         Dim rader As New List(Of Object())
         Dim konton As DataTable = Kontosummor("2600", "2699", MRFromTB.Text, MRTomTB.Text)
         Grupper(rader, konton, 1, Function(i) New Double() {nullhantering(konton.Rows(i)("summa"), "T")})
         rader.Add(Kolumnrad(SmallFontB, {resultat}, 1, 40, If(resultat < 0, "Moms att betala", "Moms att få tillbaka")))
-        Skrivsida(e, PrintDocument5, utskrifttyp, MRFromTB.Text & " - " & MRTomTB.Text, rader)
-    End Sub
+        Return rader
+    End Function
 
-    Private Sub PrintDocument2_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
+    Private Function Jamforelserader() As List(Of Object())
         Dim rader As New List(Of Object())
         Dim konton As DataTable = Kontosummor("3000", "9999", "", "")
         Dim typ As String = If(Kol1PeriodRB.Checked, "Period", "Saldo t.o.m.")
@@ -409,16 +430,16 @@ Partial Public Class RedrapportF
         rader.Add(datumrad.ToArray())
         Grupper(rader, konton, kolumner.Count, Function(i) kolumner.Select(Function(k) k(i)).ToArray())
         rader.Add(Kolumnrad(SmallFontB, {resultat, resultat2, resultat3}, kolumner.Count, 40, "Resultat"))
-        Skrivsida(e, PrintDocument2, utskrifttyp, yearbegin & " - " & Kol1TB.Text, rader)
-    End Sub
+        Return rader
+    End Function
 
     ''' <summary>Per account of konton: its sum from yearbegin to datum ("Saldo t.o.m."), over datum's month
     ''' ("Period"), or its monthly budgets from the fiscal year's first month to datum's month.</summary>
     Private Function Kolumnvarden(ByVal konton As DataTable, ByVal typ As String, ByVal datum As String) As Double()
-        Dim summor As DataTable
+        Dim summor As DataTable = Nothing
         If typ = "Period" Then
             summor = Kontosummor("3000", "9999", Strings.Left(datum, 7) & "-01", Strings.Left(datum, 7) & "-31")
-        Else
+        ElseIf typ = "Saldo t.o.m." Then
             summor = Kontosummor("3000", "9999", yearbegin, datum)
         End If
         Dim varden(konton.Rows.Count - 1) As Double

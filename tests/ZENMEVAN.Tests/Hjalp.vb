@@ -75,8 +75,7 @@ Public Module Hjalp
 
     ''' <summary>Runs SQL against the program's database with ? parameters; returns the first value.</summary>
     Public Function Sql(ByVal fraga As String, ParamArray ByVal varden() As Object) As Object
-        Using conn As New OdbcConnection("DSN=" & odbcsourcer & "; Database=" & databasnamn & ";Uid=v2000;Pwd=" & odbclosen)
-            conn.Open()
+        Using conn As OdbcConnection = Anslutning()
             Dim cmd As New OdbcCommand(fraga, conn)
             For Each v As Object In varden
                 cmd.Parameters.AddWithValue("?", v)
