@@ -148,6 +148,7 @@ Public Class KontoplanF
         ' GetChanges returns Nothing when no row was added, edited or deleted.
         Dim dsChanges As DataSet = ds.GetChanges()
         If Not dsChanges Is Nothing Then
+            decimalpunkt()
             dtAdapter.Update(ds.Tables(0))
         End If
         ds.AcceptChanges()

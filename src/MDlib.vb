@@ -35,6 +35,15 @@ Public Module MDlib
         If doc.PrintController.IsPreview Then doc.PrintController = New Printing.StandardPrintController()
     End Sub
 
+    Private Declare Function setlocale Lib "libc" (ByVal kategori As Integer, ByVal lokal As String) As IntPtr
+
+    ''' <summary>Mono sets the C library's locale from LANG, and MariaDB's ODBC driver then writes the decimal
+    ''' parameters that the command builders send with a decimal comma, which MariaDB refuses; this gives
+    ''' the driver its decimal point back (category 1 is glibc's LC_NUMERIC).</summary>
+    Public Sub decimalpunkt()
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then setlocale(1, "C")
+    End Sub
+
     ''' <summary>The supplier that getleverantor found, for DagbokF.Skrivatillform.</summary>
     Friend levnr, levnamn As String
     Private senastetimestamp As String = ""
