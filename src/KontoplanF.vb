@@ -47,6 +47,7 @@ Public Class KontoplanF
         ' The grid is bound to the DefaultView, not the table; rakidCB_SelectedIndexChanged and
         ' DataGridView1_UserDeletedRow reach the table through that view.
         DataGridView1.DataSource = CreateDataSet.Tables(0).DefaultView
+        rutnatmono(DataGridView1)
         With DataGridView1.ColumnHeadersDefaultCellStyle
             .BackColor = Color.Gray
             .ForeColor = Color.White

@@ -36,6 +36,7 @@ Public Class LevSokF
         Gnamn.Text = Firmanamn
         Sokbegrepp.Text = ""
         DataGridView1.DataSource = CreateDataSet().Tables(0).DefaultView
+        rutnatmono(DataGridView1)
 
         With DataGridView1.ColumnHeadersDefaultCellStyle
             .BackColor = Color.Gray

@@ -44,6 +44,67 @@ Public Module MDlib
         If Type.GetType("Mono.Runtime") IsNot Nothing Then setlocale(1, "C")
     End Sub
 
+    ''' <summary>Mono's bound grid adds a data row as soon as the current cell enters its new row and then
+    ''' loses that row's edits, adds blank rows or fails; nor does its Delete key raise UserDeletingRow and
+    ''' UserDeletedRow. Under Mono this gives the grid .NET's ways: the new row gets its data row, and
+    ''' UserAddedRow, when editing begins in it, and the Delete key raises both events.</summary>
+    Public Sub rutnatmono(ByVal grid As DataGridView)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        AddHandler grid.CellEnter, AddressOf nyradin
+        AddHandler grid.Leave, Sub() monofalt(grid, "is_binding", False)
+        AddHandler grid.CellBeginEdit, AddressOf nyradborjar
+        AddHandler grid.KeyDown, AddressOf radertangent
+    End Sub
+
+    Private Sub monofalt(ByVal grid As DataGridView, ByVal namn As String, ByVal varde As Object)
+        GetType(DataGridView).GetField(namn, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(grid, varde)
+    End Sub
+
+    Private Sub monohandelse(ByVal grid As DataGridView, ByVal namn As String, ByVal e As EventArgs)
+        Dim lista As ComponentModel.EventHandlerList = GetType(ComponentModel.Component).GetProperty("Events", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(grid)
+        Dim handelse As [Delegate] = lista(GetType(DataGridView).GetField(namn & "Event", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing))
+        If handelse IsNot Nothing Then handelse.DynamicInvoke(grid, e)
+    End Sub
+
+    ''' <summary>Mono adds the data row when the current cell has entered the new row, unless it is binding.
+    ''' The currency position, which stops at the last data row, may have taken the current cell there.</summary>
+    Private Sub nyradin(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+        Dim grid As DataGridView = sender
+        monofalt(grid, "is_binding", e.RowIndex = grid.NewRowIndex)
+        If e.RowIndex = grid.NewRowIndex AndAlso grid.CurrentCell.RowIndex <> e.RowIndex Then grid.CurrentCell = grid(e.ColumnIndex, e.RowIndex)
+    End Sub
+
+    ''' <summary>Editing begins in the new row: it becomes a row of the table, and the row that Mono's grid
+    ''' adds for that, last while the grid is without its own new row, is the new row.</summary>
+    Private Sub nyradborjar(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
+        Dim grid As DataGridView = sender
+        monofalt(grid, "is_binding", False)
+        If e.RowIndex <> grid.NewRowIndex Then Exit Sub
+        Dim tabell As DataTable = CType(grid.DataSource, DataView).Table
+        monofalt(grid, "editing_row", Nothing)
+        tabell.Rows.Add(tabell.NewRow())
+        monofalt(grid, "editing_row", grid.Rows(grid.NewRowIndex))
+        monohandelse(grid, "UserAddedRow", New DataGridViewRowEventArgs(grid.Rows(grid.NewRowIndex)))
+    End Sub
+
+    ''' <summary>Deletes the selected rows, each between its two events, and leaves none selected for Mono's
+    ''' own Delete, which follows this event.</summary>
+    Private Sub radertangent(ByVal sender As Object, ByVal e As KeyEventArgs)
+        Dim grid As DataGridView = sender
+        If e.KeyCode <> Keys.Delete OrElse Not grid.AllowUserToDeleteRows Then Exit Sub
+        For Each rad As DataGridViewRow In grid.SelectedRows.Cast(Of DataGridViewRow)().ToList()
+            If rad.DataGridView Is grid AndAlso Not rad.IsNewRow Then
+                Dim fraga As New DataGridViewRowCancelEventArgs(rad)
+                monohandelse(grid, "UserDeletingRow", fraga)
+                If Not fraga.Cancel Then
+                    grid.BindingContext(grid.DataSource).RemoveAt(rad.Index)
+                    monohandelse(grid, "UserDeletedRow", New DataGridViewRowEventArgs(rad))
+                End If
+            End If
+        Next
+        grid.ClearSelection()
+    End Sub
+
     ''' <summary>The supplier that getleverantor found, for DagbokF.Skrivatillform.</summary>
     Friend levnr, levnamn As String
     Private senastetimestamp As String = ""
