@@ -6,8 +6,10 @@ Public Class Startmeny
         Text = Prognamn & " " & vernr & " - " & Firmanamn
     End Sub
 
+    ''' <summary>Shown comes before the menu takes the focus, which lifts it over the requested window;
+    ''' that window is opened after.</summary>
     Private Sub Startmeny_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
-        OpenRequestedFormIfAny()
+        BeginInvoke(New Action(AddressOf OpenRequestedFormIfAny))
     End Sub
 
     Private Sub KontoplanB_Click(sender As Object, e As EventArgs) Handles KontoplanB.Click
