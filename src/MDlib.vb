@@ -46,14 +46,16 @@ Public Module MDlib
 
     ''' <summary>Mono's bound grid adds a data row as soon as the current cell enters its new row and then
     ''' loses that row's edits, adds blank rows or fails; nor does its Delete key raise UserDeletingRow and
-    ''' UserDeletedRow. Under Mono this gives the grid .NET's ways: the new row gets its data row, and
-    ''' UserAddedRow, when editing begins in it, and the Delete key raises both events.</summary>
+    ''' UserDeletedRow, nor a click on a row's header make the row current. Under Mono this gives the grid
+    ''' .NET's ways: the new row gets its data row, and UserAddedRow, when editing begins in it, the Delete
+    ''' key raises both events and the header's row becomes current.</summary>
     Public Sub rutnatmono(ByVal grid As DataGridView)
         If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
         AddHandler grid.CellEnter, AddressOf nyradin
         AddHandler grid.Leave, Sub() monofalt(grid, "is_binding", False)
         AddHandler grid.CellBeginEdit, AddressOf nyradborjar
         AddHandler grid.KeyDown, AddressOf radertangent
+        AddHandler grid.MouseDown, AddressOf radhuvud
     End Sub
 
     Private Sub monofalt(ByVal grid As DataGridView, ByVal namn As String, ByVal varde As Object)
@@ -85,6 +87,13 @@ Public Module MDlib
         tabell.Rows.Add(tabell.NewRow())
         monofalt(grid, "editing_row", grid.Rows(grid.NewRowIndex))
         monohandelse(grid, "UserAddedRow", New DataGridViewRowEventArgs(grid.Rows(grid.NewRowIndex)))
+    End Sub
+
+    ''' <summary>A click on a row's header makes the row current, as in .NET, before Mono selects it.</summary>
+    Private Sub radhuvud(ByVal sender As Object, ByVal e As MouseEventArgs)
+        Dim grid As DataGridView = sender
+        Dim traff As DataGridView.HitTestInfo = grid.HitTest(e.X, e.Y)
+        If traff.Type = DataGridViewHitTestType.RowHeader Then grid.CurrentCell = grid(Math.Max(grid.CurrentCellAddress.X, 0), traff.RowIndex)
     End Sub
 
     ''' <summary>Deletes the selected rows, each between its two events, and leaves none selected for Mono's
