@@ -26,6 +26,35 @@ Public Module Hjalp
         End Try
     End Sub
 
+    ''' <summary>Runs one of the grid's own input methods, as the mouse or a key does.</summary>
+    Private Sub Rutnat(ByVal grid As DataGridView, ByVal metod As String, ByVal e As EventArgs)
+        Try
+            GetType(DataGridView).GetMethod(metod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {e})
+        Catch ex As TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Sub
+
+    ''' <summary>A mouse click on a cell of the grid; column -1 is the row's header.</summary>
+    Public Sub Klicka(ByVal grid As DataGridView, ByVal kolumn As Integer, ByVal rad As Integer)
+        Dim ruta As Rectangle = grid.GetCellDisplayRectangle(kolumn, rad, False)
+        Dim mus As New MouseEventArgs(MouseButtons.Left, 1, ruta.X + 5, ruta.Y + 5, 0)
+        Rutnat(grid, "OnMouseDown", mus)
+        Rutnat(grid, "OnMouseUp", mus)
+    End Sub
+
+    ''' <summary>A key pressed in the grid: its KeyDown, then the grid's own key processing.</summary>
+    Public Sub Tangent(ByVal grid As DataGridView, ByVal tangent As Keys)
+        Rutnat(grid, "OnKeyDown", New KeyEventArgs(tangent))
+    End Sub
+
+    ''' <summary>Text typed into the current cell, which its first key puts in edit mode, then a key.</summary>
+    Public Sub Skriv(ByVal grid As DataGridView, ByVal text As String, ByVal sist As Keys)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = text
+        Tangent(grid, sist)
+    End Sub
+
     ''' <summary>Runs the action; each message box it shows is answered with svar and each print preview
     ''' is rendered and closed. Returns the message texts and "Förhandsgranskning: N sidor" per preview.</summary>
     Public Function Svara(ByVal action As Action, Optional ByVal svar As DialogResult = DialogResult.OK) As List(Of String)

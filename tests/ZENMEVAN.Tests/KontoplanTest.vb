@@ -10,7 +10,8 @@ Public Class KontoplanTest
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Sql("DELETE FROM kontoplan WHERE clientid = '1' AND (rakenskapid = '9901' OR kontonummer = '1940')")
+        Sql("DELETE FROM kontoplan WHERE clientid = '1' AND (rakenskapid = '9901' OR kontonummer IN ('1940', '5010'))")
+        Sql("UPDATE kontoplan SET ingaendebalans = IF(kontonummer = '1910', 1000, 49000) WHERE clientid = '1' AND rakenskapid = '2026' AND kontonummer IN ('1910', '1930')")
         Sql("DELETE FROM nummerserier WHERE clientid = '1' AND serienamn = 'Nästa verifnummer 9901'")
         Sql("DELETE FROM dagbok WHERE text = 'Kontoplantest'")
         Borja()
@@ -21,29 +22,27 @@ Public Class KontoplanTest
     End Function
 
     <Fact>
-    Public Sub LaddarAretsKontonOchDifferensenOchSparaNyttKontoMedGrupp()
+    Public Sub LaddarAretsKontonOchSparaKontonSomRedigeratsOchLagtsTillIGriden()
         Assert.Equal({"1910", "1930", "2081", "2440", "2610", "2640", "3010", "4010"}, Konton())
         Assert.Contains("2026", k.rakidCB.Items.Cast(Of String)())
         Assert.Equal("0,00", k.DiffL.Text)
         Assert.True(k.SparaB.Enabled)
 
-        Dim dv As DataView = k.DataGridView1.DataSource
-        dv.AddNew()
-        k.DataGridView1.CurrentCell = k.DataGridView1.Rows(dv.Count - 1).Cells(3)
-        Kor(k, "DataGridView1_UserAddedRow", New DataGridViewRowEventArgs(k.DataGridView1.CurrentRow))
-        k.DataGridView1.CurrentRow.Cells(3).Value = "1940"
-        k.DataGridView1.CurrentRow.Cells(4).Value = "Bankkonto 2"
-        k.DataGridView1.CurrentRow.Cells(9).Value = 0
-        k.BindingContext(dv).EndCurrentEdit()
+        Dim g As DataGridView = k.DataGridView1
+        Klicka(g, 9, 0) : Skriv(g, "1500,50", Keys.Enter)
+        Klicka(g, 9, 1) : Skriv(g, "48499,50", Keys.Enter)
+        Klicka(g, 3, g.NewRowIndex) : Skriv(g, "5010", Keys.Tab) : Skriv(g, "Lokalhyra", Keys.Enter)
+        Assert.Equal("0,00", k.DiffL.Text)
         Kor(k, "Spara_Click")
-        Assert.Equal("Kassa och bank", Sql("SELECT kontogrupp FROM kontoplan WHERE clientid = '1' AND rakenskapid = '2026' AND kontonummer = '1940'"))
-        Assert.NotEqual("", Sql("SELECT mytimestamp FROM kontoplan WHERE clientid = '1' AND rakenskapid = '2026' AND kontonummer = '1940'"))
+        Assert.Equal(1500.5D, CDec(Sql("SELECT ingaendebalans FROM kontoplan WHERE clientid = '1' AND rakenskapid = '2026' AND kontonummer = '1910'")))
+        Assert.Equal(48499.5D, CDec(Sql("SELECT ingaendebalans FROM kontoplan WHERE clientid = '1' AND rakenskapid = '2026' AND kontonummer = '1930'")))
+        Assert.Equal("Lokalhyra Övriga rörelseutgifter", Sql("SELECT CONCAT(kontonamn, ' ', kontogrupp) FROM kontoplan WHERE clientid = '1' AND rakenskapid = '2026' AND kontonummer = '5010' AND mytimestamp <> ''"))
+        Assert.Equal({"1910", "1930", "2081", "2440", "2610", "2640", "3010", "4010", "5010"}, Konton())
     End Sub
 
     <Fact>
     Public Sub ObalanseradIngaendebalansSparasBaraEfterVarningen()
-        k.DataGridView1.Rows(0).Cells(9).Value = 1500
-        Kor(k, "DataGridView1_CellEndEdit", New DataGridViewCellEventArgs(9, 0))
+        Klicka(k.DataGridView1, 9, 0) : Skriv(k.DataGridView1, "1500", Keys.Enter)
         Assert.Equal("500,00", k.DiffL.Text)
         Assert.False(k.SparaB.Enabled)
         Svara(Sub() Kor(k, "Gnamn_Click"), DialogResult.Cancel)
@@ -54,15 +53,20 @@ Public Class KontoplanTest
     End Sub
 
     <Fact>
-    Public Sub BorttagningAvAnvantKontoVarnarOchLaddarOm()
+    Public Sub DeleteVarnarForKontoIDagbokenOchTarBortAnnatKontoViaSpara()
         Sql("INSERT INTO dagbok (clientid, rakenskapid, verifnummer, datum, text, kontonummer, belopp) VALUES ('1', '2026', 1, '2026-02-01', 'Kontoplantest', '1910', 10)")
-        k.DataGridView1.CurrentCell = k.DataGridView1.Rows(0).Cells(3)
-        Kor(k, "DataGridView1_UserDeletingRow", New DataGridViewRowCancelEventArgs(k.DataGridView1.Rows(0)))
-        CType(k.DataGridView1.DataSource, DataView)(0).Delete()
-        Assert.DoesNotContain("1910", Konton())
-        Dim varning = Svara(Sub() Kor(k, "DataGridView1_UserDeletedRow", New DataGridViewRowEventArgs(k.DataGridView1.Rows(0))))
+        Sql("INSERT INTO kontoplan (clientid, rakenskapid, kontonummer, kontonamn) VALUES ('1', '2026', '1940', 'Bankkonto 2')")
+        Dim g As DataGridView = k.DataGridView1
+        Klicka(g, -1, 0)
+        Dim varning = Svara(Sub() Tangent(g, Keys.Delete))
         Assert.StartsWith("Ogiltig kontoborttagning", varning.Single())
-        Assert.Equal("1910", Konton().First())
+        Assert.Equal({"1910", "1930", "1940"}, Konton().Take(3))
+
+        Klicka(g, -1, 2)
+        Assert.Empty(Svara(Sub() Tangent(g, Keys.Delete)))
+        Assert.Equal({"1910", "1930", "2081"}, Konton().Take(3))
+        Kor(k, "Spara_Click")
+        Assert.Null(Sql("SELECT kontonamn FROM kontoplan WHERE clientid = '1' AND rakenskapid = '2026' AND kontonummer = '1940'"))
     End Sub
 
     <Fact>

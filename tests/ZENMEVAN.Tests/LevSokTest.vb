@@ -7,7 +7,7 @@ Public Class LevSokTest
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Sql("DELETE FROM levreg WHERE levnr LIKE 'T8%'")
+        Sql("DELETE FROM levreg WHERE levnr LIKE 'T8%' OR levnr IS NULL")
         Borja()
     End Sub
 
@@ -23,15 +23,19 @@ Public Class LevSokTest
             Assert.Equal({"Testlev Beta"}, namn)
         Next
 
-        l.DataGridView1.Rows(0).Cells(6).Value = "08-123456"
-        l.BindingContext(l.DataGridView1.DataSource).EndCurrentEdit()
+        Dim g As DataGridView = l.DataGridView1
+        Klicka(g, 6, 0) : Skriv(g, "08-123456", Keys.Enter)
+        Klicka(g, 1, g.NewRowIndex) : Skriv(g, "T803", Keys.Tab) : Skriv(g, "Testlev Gamma", Keys.Enter)
         Kor(l, "Spara_Click")
         Assert.Equal("08-123456", Sql("SELECT telefon FROM levreg WHERE levnr = 'T802'"))
+        Assert.Equal("Testlev Gamma", Sql("SELECT levnamn FROM levreg WHERE levnr = 'T803'"))
+        Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM levreg WHERE levnr IS NULL")))
 
-        l.DataGridView1.CurrentCell = l.DataGridView1.Rows(0).Cells(2)
-        Kor(l, "DataGridView1_CellClick", New DataGridViewCellEventArgs(2, 0))
+        Klicka(g, 2, 0)
         Dim dagbok As DagbokF = Application.OpenForms.OfType(Of DagbokF)().Single()
         Assert.Equal("T802 Testlev Beta", dagbok.TextTB.Text)
         Assert.Same(dagbok.FaktNRTB, dagbok.ActiveControl)
+        Klicka(g, 2, g.NewRowIndex)
+        Assert.True(dagbok.Visible)
     End Sub
 End Class
