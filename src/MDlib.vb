@@ -68,8 +68,9 @@ Public Module MDlib
         If handelse IsNot Nothing Then handelse.DynamicInvoke(grid, e)
     End Sub
 
-    ''' <summary>Mono adds the data row when the current cell has entered the new row, unless it is binding.
-    ''' The currency position, which stops at the last data row, may have taken the current cell there.</summary>
+    ''' <summary>While the current cell is in the new row, the grid counts as binding, so Mono adds no data row
+    ''' for it. The currency position, which stops at the last data row, may have taken the current cell
+    ''' there from the new row; it goes back.</summary>
     Private Sub nyradin(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
         Dim grid As DataGridView = sender
         monofalt(grid, "is_binding", e.RowIndex = grid.NewRowIndex)
