@@ -46,17 +46,25 @@ Public Module MDlib
 
     ''' <summary>Mono's bound grid adds a data row as soon as the current cell enters its new row and then
     ''' loses that row's edits, adds blank rows or fails; nor does its Delete key raise UserDeletingRow and
-    ''' UserDeletedRow, nor a click on a row's header make the row current. Under Mono this gives the grid
-    ''' .NET's ways: the new row gets its data row, and UserAddedRow, when editing begins in it, the Delete
-    ''' key raises both events and the header's row becomes current.</summary>
+    ''' UserDeletedRow, nor a click on a row's header make the row current, and an edit given up with Esc
+    ''' leaves the focus with the editing control that it removes. Under Mono this gives the grid .NET's
+    ''' ways: the new row gets its data row, and UserAddedRow, when editing begins in it, and Esc outside an
+    ''' edit gives that row up again; the grid keeps the focus when an edit ends, the Delete key raises both
+    ''' events and the header's row becomes current.</summary>
     Public Sub rutnatmono(ByVal grid As DataGridView)
         If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
         AddHandler grid.CellEnter, AddressOf nyradin
         AddHandler grid.Leave, Sub() monofalt(grid, "is_binding", False)
+        AddHandler grid.Leave, Sub() tillagdrad = Nothing
         AddHandler grid.CellBeginEdit, AddressOf nyradborjar
         AddHandler grid.KeyDown, AddressOf radertangent
+        AddHandler grid.KeyDown, AddressOf escapetangent
+        AddHandler grid.ControlRemoved, Sub(s, e) If grid.FindForm().ActiveControl Is e.Control Then grid.Focus()
         AddHandler grid.MouseDown, AddressOf radhuvud
     End Sub
+
+    ''' <summary>The row that editing added in the new row, until the current cell or the grid is left.</summary>
+    Private tillagdrad As DataGridViewRow
 
     Private Sub monofalt(ByVal grid As DataGridView, ByVal namn As String, ByVal varde As Object)
         GetType(DataGridView).GetField(namn, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(grid, varde)
@@ -74,6 +82,7 @@ Public Module MDlib
     Private Sub nyradin(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
         Dim grid As DataGridView = sender
         monofalt(grid, "is_binding", e.RowIndex = grid.NewRowIndex)
+        If grid.Rows(e.RowIndex) IsNot tillagdrad Then tillagdrad = Nothing
         If e.RowIndex = grid.NewRowIndex AndAlso grid.CurrentCell.RowIndex <> e.RowIndex Then grid.CurrentCell = grid(e.ColumnIndex, e.RowIndex)
     End Sub
 
@@ -87,7 +96,17 @@ Public Module MDlib
         monofalt(grid, "editing_row", Nothing)
         tabell.Rows.Add(tabell.NewRow())
         monofalt(grid, "editing_row", grid.Rows(grid.NewRowIndex))
+        tillagdrad = grid.Rows(e.RowIndex)
         monohandelse(grid, "UserAddedRow", New DataGridViewRowEventArgs(grid.Rows(grid.NewRowIndex)))
+    End Sub
+
+    ''' <summary>Esc, once the cell's edit is given up, gives up the row that editing added, as .NET's grid
+    ''' gives up its new row.</summary>
+    Private Sub escapetangent(ByVal sender As Object, ByVal e As KeyEventArgs)
+        Dim grid As DataGridView = sender
+        If e.KeyCode = Keys.Escape AndAlso Not grid.IsCurrentCellInEditMode AndAlso tillagdrad IsNot Nothing AndAlso tillagdrad Is grid.CurrentRow Then
+            grid.BindingContext(grid.DataSource).RemoveAt(tillagdrad.Index)
+        End If
     End Sub
 
     ''' <summary>A click on a row's header makes the row current, as in .NET, before Mono selects it.</summary>

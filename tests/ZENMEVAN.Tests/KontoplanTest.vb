@@ -31,6 +31,7 @@ Public Class KontoplanTest
         Dim g As DataGridView = k.DataGridView1
         Klicka(g, 9, 0) : Skriv(g, "1500,50", Keys.Enter)
         Klicka(g, 9, 1) : Skriv(g, "48499,50", Keys.Enter)
+        Klicka(g, 3, g.NewRowIndex) : Skriv(g, "5020", Keys.Escape) : Tangent(g, Keys.Escape)
         Klicka(g, 3, g.NewRowIndex) : Skriv(g, "5010", Keys.Tab) : Skriv(g, "Lokalhyra", Keys.Enter)
         Assert.Equal("0,00", k.DiffL.Text)
         Kor(k, "Spara_Click")
