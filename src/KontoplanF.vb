@@ -355,9 +355,10 @@ Public Class KontoplanF
         yPos = 100
         For n As Integer = sMax To DataGridView1.RowCount - 1
 
-            kontonr = DataGridView1.Rows(n).Cells(3).Value
-            kontonamn = DataGridView1.Rows(n).Cells(4).Value
-            groupname = DataGridView1.Rows(n).Cells(5).Value
+            ' An account added and saved since the year was loaded still holds DBNull in the grid.
+            kontonr = MDlib.nullhantering(DataGridView1.Rows(n).Cells(3).Value, "S")
+            kontonamn = MDlib.nullhantering(DataGridView1.Rows(n).Cells(4).Value, "S")
+            groupname = MDlib.nullhantering(DataGridView1.Rows(n).Cells(5).Value, "S")
             ' Seeding oldgroupname makes the first row print a header. On later pages oldgroupname
             ' starts empty, so the first row of each page repeats its group header.
             If n = 0 Then
@@ -451,6 +452,7 @@ Public Class KontoplanF
             End If
 
             CreateDataSet()
+            Ingaendesummering()
 
         End If
 
@@ -506,7 +508,8 @@ Public Class KontoplanF
     Private Sub DataGridView1_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) _
         Handles DataGridView1.UserDeletingRow
 
-        r = DataGridView1.CurrentRow.Index
+        ' The row being deleted, which is not the current row when several are deleted at once.
+        r = e.Row.Index
         dbkontonr = DataGridView1.Rows(r).Cells(3).Value
 
 
@@ -524,9 +527,8 @@ Public Class KontoplanF
         Dim s As String
         Dim p As Integer = 0
 
-        ' Index 0 is not cleared here; it is overwritten only when at least one series name
-        ' qualifies.
-        For n As Integer = 1 To 30
+        ' Index 0 is cleared too, so a client without series leaves no year of another client.
+        For n As Integer = 0 To 30
             MDlib.rid(n) = ""
         Next
 
@@ -547,15 +549,15 @@ Public Class KontoplanF
 
                 ' Only series whose names start with "Nästa veri" and are longer than 10
                 ' characters carry a fiscal year id. Rows come ordered by serienamn, so identical
-                ' names are adjacent and the check on r skips repeats.
+                ' names are adjacent and the check on r, without the padding below, skips repeats.
                 If Strings.Left(dr("Serienamn"), 10) = "Nästa veri" And Len(dr("Serienamn")) > 10 Then
-                    If r = dr("Serienamn") Then
+                    If RTrim(r) = RTrim(dr("Serienamn")) Then
                     Else
                         r = dr("Serienamn")
-                        ' Shorter names get four spaces so Len(r) - 18 is not negative; a
-                        ' 15-character name becomes 19 and Right takes one character.
+                        ' Shorter names are padded to 19 characters so Len(r) - 18 is not
+                        ' negative; Right then takes one blank and the entry is empty.
                         If Len(r) < 19 Then
-                            r = r & "    "
+                            r = r.PadRight(19)
                         End If
 
                         MDlib.rid(p) = MDlib.BLANKBORT(Strings.Right(r, Len(r) - 18))

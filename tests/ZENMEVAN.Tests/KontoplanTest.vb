@@ -39,6 +39,8 @@ Public Class KontoplanTest
         Assert.Equal(48499.5D, CDec(Sql("SELECT ingaendebalans FROM kontoplan WHERE clientid = '1' AND rakenskapid = '2026' AND kontonummer = '1930'")))
         Assert.Equal("Lokalhyra Övriga rörelseutgifter", Sql("SELECT CONCAT(kontonamn, ' ', kontogrupp) FROM kontoplan WHERE clientid = '1' AND rakenskapid = '2026' AND kontonummer = '5010' AND mytimestamp <> ''"))
         Assert.Equal({"1910", "1930", "2081", "2440", "2610", "2640", "3010", "4010", "5010"}, Konton())
+        k.FGCB.Checked = False
+        Assert.Contains("Lokalhyra", Pdf(Sub() Kor(k, "UtskriftToolStripMenuItem_Click")))
     End Sub
 
     <Fact>
@@ -58,7 +60,7 @@ Public Class KontoplanTest
         Sql("INSERT INTO dagbok (clientid, rakenskapid, verifnummer, datum, text, kontonummer, belopp) VALUES ('1', '2026', 1, '2026-02-01', 'Kontoplantest', '1910', 10)")
         Sql("INSERT INTO kontoplan (clientid, rakenskapid, kontonummer, kontonamn) VALUES ('1', '2026', '1940', 'Bankkonto 2')")
         Dim g As DataGridView = k.DataGridView1
-        Klicka(g, -1, 0)
+        Klicka(g, -1, 2) : g.Rows(0).Selected = True
         Dim varning = Svara(Sub() Tangent(g, Keys.Delete))
         Assert.StartsWith("Ogiltig kontoborttagning", varning.Single())
         Assert.Equal({"1910", "1930", "1940"}, Konton().Take(3))
@@ -75,10 +77,13 @@ Public Class KontoplanTest
         For n As Integer = 1 To 60
             Sql("INSERT INTO kontoplan (clientid, rakenskapid, kontonummer, kontonamn, kontogrupp) VALUES ('1', '9901', ?, ?, ?)", (1000 + n * 100).ToString(), "Konto " & n, k.Getkontogrupp((1000 + n * 100).ToString()))
         Next
+        Sql("UPDATE kontoplan SET ingaendebalans = 125 WHERE clientid = '1' AND rakenskapid = '9901' AND kontonummer = '1100'")
         k.rakidCB.Items.Add("9901")
         k.rakidCB.SelectedItem = "9901"
         Assert.Equal("9901", rakenskapID)
         Assert.Equal(60, Konton().Count)
+        Assert.Equal("125,00", k.DiffL.Text)
+        Assert.False(k.SparaB.Enabled)
 
         k.FGCB.Checked = False
         Dim text As String = Pdf(Sub() Kor(k, "UtskriftToolStripMenuItem_Click"))
@@ -90,6 +95,12 @@ Public Class KontoplanTest
 
         k.FGCB.Checked = True
         Assert.Equal({"Förhandsgranskning: " & sidor & " sidor"}, Svara(Sub() Kor(k, "UtskriftToolStripMenuItem_Click")))
+
+        ' A year with no account from 3000 up: the balance stops at the grid's last row.
+        k.rakidCB.Items.Add("9902")
+        k.rakidCB.SelectedItem = "9902"
+        Assert.Equal("0,00", k.DiffL.Text)
+        Assert.True(k.SparaB.Enabled)
     End Sub
 
     <Fact>
