@@ -131,7 +131,8 @@ Public Class LevresbokforingF
             query.Parameters.AddWithValue("@datumfrom", FromTB.Text)
             query.Parameters.AddWithValue("@datumtom", TomTB.Text)
             query.Parameters.AddWithValue("@clientid", KlientID & " ")
-            rdr = query.ExecuteReader(CommandBehavior.CloseConnection)
+            ' The connection stays open for the specification query below.
+            rdr = query.ExecuteReader()
             left = 40
             rad2 = 8
             e.Graphics.DrawString(Firmanamn, LargeFontB, BlackFont, left, rad2)
@@ -168,6 +169,7 @@ Public Class LevresbokforingF
                 End If
                 top = top + 20
             End While
+            rdr.Close()
             If engang <> 1 Then
                 engang = 1
             End If
@@ -175,24 +177,25 @@ Public Class LevresbokforingF
         top = top + 22
         e.Graphics.DrawString("Bokföringsspecifikation", LargeFontB, BlackFont, 40, top)
         top = top + 22
-        ' This query is re-run on every page. Only rows with mytimestamp greater than the last
-        ' printed one (vtimestamp) are read, which is how a page resumes. On the first page
-        ' vtimestamp is empty.
+        ' This query is re-run on every page. Only rows after the last printed one (verifnr,
+        ' vtimestamp) in the query's order are read, which is how a page resumes. On the first page
+        ' both are empty.
         utgaende = "SELECT *  FROM Levdagbok "
         utgaende = utgaende + "Where ClientId = ? "
         utgaende = utgaende + " AND datum >= ?"
         utgaende = utgaende + " AND datum <= ?"
-        utgaende = utgaende + " AND mytimestamp > ?"
+        utgaende = utgaende + " AND (verifnummer, mytimestamp) > (?, ?)"
         If BetaladeLastaCB.Checked = False Then
             utgaende = utgaende + " And bokfort <> 'Bokfört' "
         End If
         utgaende = utgaende + " ORDER BY verifnummer,mytimestamp;"
         query = New OdbcCommand(utgaende, connection)
-        ' The marker order here is client, from, to, timestamp, which differs from the totals
-        ' query.
+        ' The marker order here is client, from, to, voucher, timestamp, which differs from the
+        ' totals query.
         query.Parameters.AddWithValue("@clientid", If(KlientID, ""))
         query.Parameters.AddWithValue("@datumfrom", FromTB.Text)
         query.Parameters.AddWithValue("@datumtom", TomTB.Text)
+        query.Parameters.AddWithValue("@verifnummer", If(verifnr, ""))
         query.Parameters.AddWithValue("@mytimestamp", If(vtimestamp, ""))
         rdr = query.ExecuteReader(CommandBehavior.CloseConnection)
         For rad As Integer = ssats To 1000
@@ -228,7 +231,8 @@ Public Class LevresbokforingF
                 End If
                 top = top + 16
                 ' A page break happens only while rad is below 55 and the text has passed 1060.
-                ' The row's timestamp is already saved, so the next page continues after it.
+                ' The row's voucher and timestamp are already saved, so the next page continues after
+                ' it.
                 If rad < 55 Then
                     If top > 1060 Then
                         e.HasMorePages = True
@@ -236,16 +240,20 @@ Public Class LevresbokforingF
                         top = 100
                         ssats = rad
                         newpage = newpage + 1
+                        rdr.Close()
                         Exit Sub
                     End If
                 End If
             End While
         Next
+        rdr.Close()
         ' Clears the paging fields after the last page so that a following print run starts from
         ' the first page.
         e.HasMorePages = False
         ssats = 1
         vtimestamp = ""
+        verifnr = ""
+        vverifnr = ""
         vkonto = ""
         vvkonto = ""
         engang = 0

@@ -10,7 +10,7 @@ Public Class LevresbokforingTest
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Sql("DELETE FROM levdagbok WHERE verifnummer IN (901, 902, 903)")
+        Sql("DELETE FROM levdagbok WHERE verifnummer IN (901, 902, 903, 911, 912)")
         Borja()
     End Sub
 
@@ -32,5 +32,27 @@ Public Class LevresbokforingTest
         Assert.DoesNotContain("Faktura Beta", Pdf(Sub() Kor(f, "UtskriftlevresbokB_Click"), DialogResult.Cancel))
         f.BetaladeLastaCB.Checked = True
         Assert.Contains("Faktura Beta", Pdf(Sub() Kor(f, "UtskriftlevresbokB_Click"), DialogResult.Cancel))
+    End Sub
+
+    <Fact>
+    Public Sub SpecifikationOverTvaSidorTarVarjeRadEnGangOchStangerSinaAnslutningar()
+        ' Voucher 911 runs onto a second page, and voucher 912 after it has older time stamps.
+        For n As Integer = 100 To 169
+            Sql("INSERT INTO levdagbok (clientid, verifnummer, datum, text, kontonummer, belopp, mytimestamp) VALUES ('1', 911, '2026-05-04', 'Faktura Gamma', '4010', 1, ?)", "v" & n)
+        Next
+        Sql("INSERT INTO levdagbok (clientid, verifnummer, datum, text, kontonummer, belopp, mytimestamp) VALUES ('1', 912, '2026-05-05', 'Faktura Delta', '2440', -70, 'u1')")
+        Dim f As New LevresbokforingF()
+        f.Show()
+        f.FromTB.Text = "2026-05-01"
+        f.TomTB.Text = "2026-05-31"
+        f.FGCB.Checked = False
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Dim anslutningar As Object = Sql("SELECT COUNT(*) FROM information_schema.PROCESSLIST")
+        Dim text As String = Pdf(Sub() Kor(f, "UtskriftlevresbokB_Click"), DialogResult.Cancel)
+        Assert.Equal(anslutningar, Sql("SELECT COUNT(*) FROM information_schema.PROCESSLIST"))
+        Assert.True(text.Split(ChrW(12)).Where(Function(s) s.Trim() <> "").Count() >= 2)
+        Assert.Equal(70, System.Text.RegularExpressions.Regex.Matches(text, "4010\s+Inköp varor\s+1,00").Count)
+        Assert.Matches("912\s+2026-05-05\s+Faktura Delta", text)
     End Sub
 End Class
