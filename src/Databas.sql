@@ -36,7 +36,7 @@ INSERT IGNORE INTO kontoplan (clientid, rakenskapid, mytimestamp, kontonummer, k
   ('1', '2026', '20260101000000000008', '4010', 'Inköp varor', 'Utgifter/kostnader varor och material', 0);
 INSERT IGNORE INTO nummerserier (clientid, serienamn, next1, senast2) VALUES
   ('1', 'Nästa verifnummer 2026', 1, '2026-01-01 2026-12-31'),
-  ('1', 'Nästa Levdagboknr 2026', 1, '2026-01-01 2026-12-31');
+  ('1', 'Nästa levdagboknr 2026', 1, '2026-01-01 2026-12-31');
 INSERT INTO levreg (levnr, levnamn, ort, bankgiro, levgrupp, levtyp)
   SELECT * FROM (SELECT '1001', 'Kontorsvaror AB', 'Stockholm', '123-4567', 'KONTOR', 'VAROR') AS ny
   WHERE NOT EXISTS (SELECT 1 FROM levreg);
