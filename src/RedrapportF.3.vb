@@ -83,9 +83,8 @@ Partial Public Class RedrapportF
         Dim sch As String = "DSN=" & MDlib.odbcsourcer & "; Database=" & MDlib.databasnamn & ";Uid=v2000;Pwd=" & MDlib.odbclosen
         Dim cnn As New OdbcConnection(sch)
         cnn.Open()
-        ' Slots 1 to 30 are cleared, but not slot 0. If the query returns no rows, rid(0) keeps
-        ' its old value and no end marker is written.
-        For l = 1 To 30 Step 1
+        ' Slots 0 to 30 are cleared, so a client without series leaves no year of another client.
+        For l = 0 To 30 Step 1
             MDlib.rid(l) = ""
         Next
         l = 0
@@ -93,7 +92,7 @@ Partial Public Class RedrapportF
         ' ODBC binds "?" by position, so the parameter name below has no effect.
         SQL = SQL & " Where clientid = ? "
         ' Sorting by name puts equal names next to each other. That lets comparing with the
-        ' previous name skip duplicates.
+        ' previous name, without the padding below, skip duplicates.
         SQL = SQL & " order by serienamn"
 
         Dim command As New OdbcCommand(SQL, cnn)
@@ -106,12 +105,13 @@ Partial Public Class RedrapportF
 
             Do While (dr.Read())
                 If VB.Left(dr("Serienamn"), 10) = "Nästa veri" And Len(dr("Serienamn")) > 10 Then
-                    If forseg = dr("Serienamn") Then
+                    If RTrim(forseg) = RTrim(dr("Serienamn")) Then
                         Continue Do
                     End If
                     forseg = dr("Serienamn")
+                    ' Shorter names are padded to 19 characters, so Right takes one blank.
                     If Len(forseg) < 19 Then
-                        forseg = forseg + "    "
+                        forseg = forseg.PadRight(19)
                     End If
                     ' This keeps the text after the 18-character prefix "Nästa verifnummer ". For
                     ' example, "Nästa verifnummer A1" (20 characters) gives Right(…, 2), which is
