@@ -343,10 +343,10 @@ Public Class KontoplanF
         x = 40
         i = 8
 
-        e.Graphics.DrawString(MDlib.Firmanamn, MDlib.LargeFontB, MDlib.BlackFont, x, i)
-        e.Graphics.DrawString("Kontoplan", MDlib.LargeFontB, MDlib.BlackFont, 580, i)
+        e.Graphics.DrawString(MDlib.Firmanamn, MDlib.LargeFontB, MDlib.BlackBrush, x, i)
+        e.Graphics.DrawString("Kontoplan", MDlib.LargeFontB, MDlib.BlackBrush, 580, i)
         i = i + 22
-        e.Graphics.DrawString("Datum: " + MDlib.today, MDlib.SmallFontR, MDlib.BlackFont, 580, i)
+        e.Graphics.DrawString("Datum: " + MDlib.today, MDlib.SmallFontR, MDlib.BlackBrush, 580, i)
         i = 80
 
         ' Static keeps the next row index across PrintPage calls of one print job; it is reset to
@@ -368,12 +368,12 @@ Public Class KontoplanF
             If (n = 0 Or groupname <> oldgroupname) Then
                 yPos = yPos + 20
                 oldgroupname = groupname
-                e.Graphics.DrawString(groupname, MDlib.SmallFontB, MDlib.BlackFont, 42, yPos)
+                e.Graphics.DrawString(groupname, MDlib.SmallFontB, MDlib.BlackBrush, 42, yPos)
                 oldgroupname = groupname
                 yPos = yPos + 20
             End If
-            e.Graphics.DrawString(kontonr, MDlib.SmallFontR, MDlib.BlackFont, 42, yPos)
-            e.Graphics.DrawString(kontonamn, MDlib.SmallFontR, MDlib.BlackFont, 42 + 114, yPos)
+            e.Graphics.DrawString(kontonr, MDlib.SmallFontR, MDlib.BlackBrush, 42, yPos)
+            e.Graphics.DrawString(kontonamn, MDlib.SmallFontR, MDlib.BlackBrush, 42 + 114, yPos)
             yPos += 20
 
 

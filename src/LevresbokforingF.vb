@@ -135,17 +135,17 @@ Public Class LevresbokforingF
             rdr = query.ExecuteReader()
             left = 40
             rad2 = 8
-            e.Graphics.DrawString(Firmanamn, LargeFontB, BlackFont, left, rad2)
-            e.Graphics.DrawString("Bokföringsorder", LargeFontB, BlackFont, 580, rad2)
+            e.Graphics.DrawString(Firmanamn, LargeFontB, BlackBrush, left, rad2)
+            e.Graphics.DrawString("Bokföringsorder", LargeFontB, BlackBrush, 580, rad2)
             rad2 = rad2 + 22
-            e.Graphics.DrawString("Datum: " + today, SmallFontR, BlackFont, 580, rad2)
-            e.Graphics.DrawString("Period ", SmallFontB, BlackFont, left, rad2)
+            e.Graphics.DrawString("Datum: " + today, SmallFontR, BlackBrush, 580, rad2)
+            e.Graphics.DrawString("Period ", SmallFontB, BlackBrush, left, rad2)
             rad2 = rad2 + 20
-            e.Graphics.DrawString(FromTB.Text + " - " + TomTB.Text, SmallFontR, BlackFont, left, rad2)
+            e.Graphics.DrawString(FromTB.Text + " - " + TomTB.Text, SmallFontR, BlackBrush, left, rad2)
             rad2 = rad2 + 20
             rad2 = 80
-            e.Graphics.DrawString("Kontonr", SmallFontB, BlackFont, 80, rad2)
-            e.Graphics.DrawString("Kontonamn", SmallFontB, BlackFont, 80 + 62, rad2)
+            e.Graphics.DrawString("Kontonr", SmallFontB, BlackBrush, 80, rad2)
+            e.Graphics.DrawString("Kontonamn", SmallFontB, BlackBrush, 80 + 62, rad2)
             Dim point As New Point(40, top)
             Dim point1 As New Point(780, top)
             e.Graphics.DrawLine(blackPen, point, point1)
@@ -157,15 +157,15 @@ Public Class LevresbokforingF
                 vkonto = nullhantering(rdr("kontonummer"), "S")
                 summa = nullhantering(rdr("summabelopp"), "T")
                 dummy = getkontot(vkonto)
-                e.Graphics.DrawString(vkonto, SmallFontR, BlackFont, 80, top)
-                e.Graphics.DrawString(RKontonamn, SmallFontR, BlackFont, 80 + 62, top)
+                e.Graphics.DrawString(vkonto, SmallFontR, BlackBrush, 80, top)
+                e.Graphics.DrawString(RKontonamn, SmallFontR, BlackBrush, 80 + 62, top)
                 ' Positive amounts go in the left column. Zero and negative amounts go 100 units
                 ' to the right. For example, 1234.5 prints as 1,234.50 with the current culture's
                 ' separators.
                 If summa > 0 Then
-                    e.Graphics.DrawString(rightpad(Format(summa, "###,##0.00")), SmallFontR, BlackFont, 535, top)
+                    e.Graphics.DrawString(rightpad(Format(summa, "###,##0.00")), SmallFontR, BlackBrush, 535, top)
                 Else
-                    e.Graphics.DrawString(rightpad(Format(summa, "###,##0.00")), SmallFontR, BlackFont, 535 + 100, top)
+                    e.Graphics.DrawString(rightpad(Format(summa, "###,##0.00")), SmallFontR, BlackBrush, 535 + 100, top)
                 End If
                 top = top + 20
             End While
@@ -175,7 +175,7 @@ Public Class LevresbokforingF
             End If
         End If
         top = top + 22
-        e.Graphics.DrawString("Bokföringsspecifikation", LargeFontB, BlackFont, 40, top)
+        e.Graphics.DrawString("Bokföringsspecifikation", LargeFontB, BlackBrush, 40, top)
         top = top + 22
         ' This query is re-run on every page. Only rows after the last printed one (verifnr,
         ' vtimestamp) in the query's order are read, which is how a page resumes. On the first page
@@ -215,19 +215,19 @@ Public Class LevresbokforingF
                     Dim point1 As New Point(780, top)
                     e.Graphics.DrawLine(blackPen, point, point1)
                     top = top + 6
-                    e.Graphics.DrawString(verifnr, SmallFontB, BlackFont, 40 + 2, top)
-                    e.Graphics.DrawString(ddatum, SmallFontB, BlackFont, 40 + 50, top)
-                    e.Graphics.DrawString(dtext, SmallFontB, BlackFont, 40 + 128, top)
+                    e.Graphics.DrawString(verifnr, SmallFontB, BlackBrush, 40 + 2, top)
+                    e.Graphics.DrawString(ddatum, SmallFontB, BlackBrush, 40 + 50, top)
+                    e.Graphics.DrawString(dtext, SmallFontB, BlackBrush, 40 + 128, top)
                     top = top + 16
                     vverifnr = verifnr
                 End If
-                e.Graphics.DrawString(vkonto, SmallFontR, BlackFont, 80 + 80, top)
+                e.Graphics.DrawString(vkonto, SmallFontR, BlackBrush, 80 + 80, top)
                 dummy = getkontot(vkonto)
-                e.Graphics.DrawString(RKontonamn, SmallFontR, BlackFont, 80 + 180, top)
+                e.Graphics.DrawString(RKontonamn, SmallFontR, BlackBrush, 80 + 180, top)
                 If summa > 0 Then
-                    e.Graphics.DrawString(rightpad(Format(summa, "##,###,##0.00")), SmallFontR, BlackFont, 80 + 390, top)
+                    e.Graphics.DrawString(rightpad(Format(summa, "##,###,##0.00")), SmallFontR, BlackBrush, 80 + 390, top)
                 Else
-                    e.Graphics.DrawString(rightpad(Format(summa, "##,###,##0.00")), SmallFontR, BlackFont, 80 + 530, top)
+                    e.Graphics.DrawString(rightpad(Format(summa, "##,###,##0.00")), SmallFontR, BlackBrush, 80 + 530, top)
                 End If
                 top = top + 16
                 ' A page break happens only while rad is below 55 and the text has passed 1060.

@@ -19,8 +19,7 @@ Public Module MDlib
     Public LargeFontB As New Font("Arial", 14, FontStyle.Bold)
     Public SmallFontB As New Font("Arial", 9, FontStyle.Bold)
     Public SmallFontR As New Font("Arial", 9, FontStyle.Regular)
-    ''' <summary>The brush that DrawString takes, despite its name.</summary>
-    Public BlackFont As Brush = Brushes.Black
+    Public BlackBrush As Brush = Brushes.Black
     Public blackPen As New Pen(Color.Black, 1)
 
     ''' <summary>Mono draws a printer's page in points where .NET draws it in hundredths of an inch, as

@@ -222,12 +222,12 @@ Partial Public Class RedrapportF
         pagenr = pagenr + 1
         If pagenr = 1 Then utskriftsrader = bygg()
         y = 8
-        e.Graphics.DrawString(Firmanamn, LargeFontB, BlackFont, 40, y)
-        e.Graphics.DrawString(rubrik, LargeFontB, BlackFont, 480, y)
+        e.Graphics.DrawString(Firmanamn, LargeFontB, BlackBrush, 40, y)
+        e.Graphics.DrawString(rubrik, LargeFontB, BlackBrush, 480, y)
         y = y + 22
-        e.Graphics.DrawString("Period: " & period, SmallFontB, BlackFont, 40, y)
-        e.Graphics.DrawString("Datum: " & today, SmallFontR, BlackFont, 480, y)
-        e.Graphics.DrawString("Sida: " & pagenr, SmallFontR, BlackFont, 700, y)
+        e.Graphics.DrawString("Period: " & period, SmallFontB, BlackBrush, 40, y)
+        e.Graphics.DrawString("Datum: " & today, SmallFontR, BlackBrush, 480, y)
+        e.Graphics.DrawString("Sida: " & pagenr, SmallFontR, BlackBrush, 700, y)
         y = 60
         e.Graphics.DrawLine(blackPen, 40, y, 780, y)
         y = y + 8
@@ -237,7 +237,7 @@ Partial Public Class RedrapportF
                 Exit Sub
             End If
             For x = 1 To utskriftsrader(startpunkt).Length - 1 Step 2
-                e.Graphics.DrawString(utskriftsrader(startpunkt)(x + 1), utskriftsrader(startpunkt)(0), BlackFont, utskriftsrader(startpunkt)(x), y)
+                e.Graphics.DrawString(utskriftsrader(startpunkt)(x + 1), utskriftsrader(startpunkt)(0), BlackBrush, utskriftsrader(startpunkt)(x), y)
             Next
             y = y + 16
             startpunkt = startpunkt + 1
