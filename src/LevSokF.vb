@@ -23,7 +23,7 @@ Public Class LevSokF
 
     End Sub
 
-    Private Sub LevListaF_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub LevSokF_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim area As Rectangle = Screen.PrimaryScreen.WorkingArea
         Me.Top = CInt(area.Height / 2 - Me.Height / 2)
         Me.Left = CInt(area.Width / 2 - Me.Width / 2)
@@ -84,7 +84,7 @@ Public Class LevSokF
         Cursor.Current = Cursors.WaitCursor
         Dim sql As String
         Dim connStr As String
-        connStr = "DSN=" & odbcsourcer & "; Database=" & databasnamn & ";Uid=" & "v2000" & ";Pwd=" & odbclosen
+        connStr = "DSN=" & odbcsourcer & "; Database=" & databasnamn & ";Uid=v2000;Pwd=" & odbclosen
         sql = "Select  * FROM Levreg "
 
         If LevnrRB.Checked Then
@@ -118,7 +118,7 @@ Public Class LevSokF
             If LevnrRB.Checked Or LevNamnRB.Checked Or LeverantörGruppRB.Checked Or LevTypRB.Checked Then
                 ' ODBC binds "?" markers by position, so the names are ignored and @fran must be
                 ' added before @till.
-                .Parameters.AddWithValue("@fran", Convert.ToString(nullhantering(Sokbegrepp.Text, "S")))
+                .Parameters.AddWithValue("@fran", nullhantering(Sokbegrepp.Text, "S"))
                 ' The upper bound is the search text with "ÖÖÖÖÖ" appended, so "Ab" selects from
                 ' "Ab" up to, but not including, "AbÖÖÖÖÖ".
                 .Parameters.AddWithValue("@till", Sokbegrepp.Text & "ÖÖÖÖÖ")
@@ -159,15 +159,12 @@ Public Class LevSokF
     Private Sub DataGridView1_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
         'vald post
         Dim valdrad As Integer = DataGridView1.CurrentRow.Index  'Val rad
-        Dim valdcell As Integer = DataGridView1.CurrentCell.ColumnIndex 'Val kolumn
         ' Column 2 is levnamn, as set in the load code.
         DagbokF.TextTB.Text = DataGridView1.Item(2, valdrad).Value
         DagbokF.Show()
         DagbokF.BringToFront()
         'dagbok
-        Dim levnamn As String
-
-        levnamn = getleverantor("LikaNamn")
+        getleverantor("LikaNamn")
         DagbokF.Skrivatillform()
         DagbokF.FaktNRTB.Focus()
     End Sub
