@@ -7,7 +7,6 @@ Imports System.Data.Odbc
 Public Class LevresbokforingF
     Dim utskrifttyp As String
     Dim vtimestamp As String
-    Dim dummy As String
     Dim vkonto As String
     Dim vvkonto As String
     Dim engang As Integer
@@ -62,10 +61,6 @@ Public Class LevresbokforingF
             Dim connectionx As New OdbcConnection(ConnString1)
             connectionx.Open()
             Dim sql As String
-            Dim sqlpart1 As String
-            Dim sqlpart2 As String
-            sqlpart1 = ""
-            sqlpart2 = ""
             sql = "Update levdagbok "
             sql = sql + " Set bokfort = 'Bokfört' "
             sql = sql + " WHERE (datum >= ? and datum <= ?)"
@@ -97,37 +92,32 @@ Public Class LevresbokforingF
         Dim rad2 As Integer
         Dim top As Integer
         Dim summa As Double
-        Dim Arial10 As New Font("Arial", 12, FontStyle.Regular)
         sidskala(e, PrintDocument1)
         top = e.MarginBounds.Top
-        Dim fmt As New StringFormat
-        ' kstart, sats and ssats keep their values across calls and across print runs, because
-        ' they are Static.
-        Static kstart As Double = 0
-        Dim utgaende As String
-        Dim OBS As String
+        Dim sql As String
+        Dim connStr As String
         Dim rdr As OdbcDataReader
         Dim query As OdbcCommand
+        ' ssats keeps its value across calls and across print runs, because it is Static.
         Static ssats As Integer = 1
-        Dim sats(10) As Double
-        utgaende = ""
-        OBS = "DSN=" + odbcsourcer + "; Database=" + databasnamn + ";Uid=v2000;Pwd=" + odbclosen
-        Dim connection As New OdbcConnection(OBS)
+        sql = ""
+        connStr = "DSN=" + odbcsourcer + "; Database=" + databasnamn + ";Uid=v2000;Pwd=" + odbclosen
+        Dim connection As New OdbcConnection(connStr)
         connection.Open()
         ' Only the first page (newpage = 0) prints the heading and the per-account totals. Later
         ' pages go straight to the specification.
         If newpage > 0 Then
         Else
-            utgaende = "Select kontonummer, sum(belopp) as summabelopp"
-            utgaende = utgaende + " FROM Levdagbok "
-            utgaende = utgaende + " WHERE (datum >= ? and datum <= ?)"
-            utgaende = utgaende + " AND clientid = ? "
+            sql = "Select kontonummer, sum(belopp) as summabelopp"
+            sql = sql + " FROM Levdagbok "
+            sql = sql + " WHERE (datum >= ? and datum <= ?)"
+            sql = sql + " AND clientid = ? "
             If BetaladeLastaCB.Checked = False Then
-                utgaende = utgaende + " And bokfort <> 'Bokfört' "
+                sql = sql + " And bokfort <> 'Bokfört' "
             End If
-            utgaende = utgaende + "Group by kontonummer "
-            utgaende = utgaende + "ORDER BY kontonummer "
-            query = New OdbcCommand(utgaende, connection)
+            sql = sql + "Group by kontonummer "
+            sql = sql + "ORDER BY kontonummer "
+            query = New OdbcCommand(sql, connection)
             query.Parameters.AddWithValue("@datumfrom", FromTB.Text)
             query.Parameters.AddWithValue("@datumtom", TomTB.Text)
             query.Parameters.AddWithValue("@clientid", KlientID & " ")
@@ -156,7 +146,7 @@ Public Class LevresbokforingF
             While rdr.Read()
                 vkonto = nullhantering(rdr("kontonummer"), "S")
                 summa = nullhantering(rdr("summabelopp"), "T")
-                dummy = getkontot(vkonto)
+                getkontot(vkonto)
                 e.Graphics.DrawString(vkonto, SmallFontR, BlackBrush, 80, top)
                 e.Graphics.DrawString(RKontonamn, SmallFontR, BlackBrush, 80 + 62, top)
                 ' Positive amounts go in the left column. Zero and negative amounts go 100 units
@@ -180,16 +170,16 @@ Public Class LevresbokforingF
         ' This query is re-run on every page. Only rows after the last printed one (verifnr,
         ' vtimestamp) in the query's order are read, which is how a page resumes. On the first page
         ' both are empty.
-        utgaende = "SELECT *  FROM Levdagbok "
-        utgaende = utgaende + "Where ClientId = ? "
-        utgaende = utgaende + " AND datum >= ?"
-        utgaende = utgaende + " AND datum <= ?"
-        utgaende = utgaende + " AND (verifnummer, mytimestamp) > (?, ?)"
+        sql = "SELECT *  FROM Levdagbok "
+        sql = sql + "Where ClientId = ? "
+        sql = sql + " AND datum >= ?"
+        sql = sql + " AND datum <= ?"
+        sql = sql + " AND (verifnummer, mytimestamp) > (?, ?)"
         If BetaladeLastaCB.Checked = False Then
-            utgaende = utgaende + " And bokfort <> 'Bokfört' "
+            sql = sql + " And bokfort <> 'Bokfört' "
         End If
-        utgaende = utgaende + " ORDER BY verifnummer,mytimestamp;"
-        query = New OdbcCommand(utgaende, connection)
+        sql = sql + " ORDER BY verifnummer,mytimestamp;"
+        query = New OdbcCommand(sql, connection)
         ' The marker order here is client, from, to, voucher, timestamp, which differs from the
         ' totals query.
         query.Parameters.AddWithValue("@clientid", If(KlientID, ""))
@@ -222,7 +212,7 @@ Public Class LevresbokforingF
                     vverifnr = verifnr
                 End If
                 e.Graphics.DrawString(vkonto, SmallFontR, BlackBrush, 80 + 80, top)
-                dummy = getkontot(vkonto)
+                getkontot(vkonto)
                 e.Graphics.DrawString(RKontonamn, SmallFontR, BlackBrush, 80 + 180, top)
                 If summa > 0 Then
                     e.Graphics.DrawString(rightpad(Format(summa, "##,###,##0.00")), SmallFontR, BlackBrush, 80 + 390, top)
