@@ -65,10 +65,8 @@ Partial Public Class RedrapportF
     ''' </summary>
     Public Function GetrakenskapID(ByVal AktDatum As String)
         Dim i As Integer
-        Dim belnr As String
         For i = 0 To 25 Step 1
-            dummy = MDlib.rid(i)
-            belnr = MDlib.getnummer("Kolla", "Nästa verifnummer " & MDlib.rid(i))
+            MDlib.getnummer("Kolla", "Nästa verifnummer " & MDlib.rid(i))
             ' yearbegin and yearend are read right after the getnummer call for rid(i), so the
             ' check depends on that order.
             If AktDatum >= MDlib.yearbegin And AktDatum <= MDlib.yearend Then
@@ -80,8 +78,8 @@ Partial Public Class RedrapportF
     End Function
 
     Public Sub Getrakid()
-        Dim sch As String = "DSN=" & MDlib.odbcsourcer & "; Database=" & MDlib.databasnamn & ";Uid=v2000;Pwd=" & MDlib.odbclosen
-        Dim cnn As New OdbcConnection(sch)
+        Dim connStr As String = "DSN=" & MDlib.odbcsourcer & "; Database=" & MDlib.databasnamn & ";Uid=v2000;Pwd=" & MDlib.odbclosen
+        Dim cnn As New OdbcConnection(connStr)
         cnn.Open()
         ' Slots 0 to 30 are cleared, so a client without series leaves no year of another client.
         For l = 0 To 30 Step 1
@@ -98,26 +96,25 @@ Partial Public Class RedrapportF
         Dim command As New OdbcCommand(SQL, cnn)
         command.Parameters.AddWithValue("clientid", MDlib.KlientID)
         Dim dr As OdbcDataReader = command.ExecuteReader(CommandBehavior.CloseConnection)
-        Dim forseg As String
-        forseg = ""
+        Dim foregaende As String
+        foregaende = ""
         If dr.HasRows = False Then
         Else
 
             Do While (dr.Read())
                 If VB.Left(dr("Serienamn"), 10) = "Nästa veri" And Len(dr("Serienamn")) > 10 Then
-                    If RTrim(forseg) = RTrim(dr("Serienamn")) Then
+                    If RTrim(foregaende) = RTrim(dr("Serienamn")) Then
                         Continue Do
                     End If
-                    forseg = dr("Serienamn")
+                    foregaende = dr("Serienamn")
                     ' Shorter names are padded to 19 characters, so Right takes one blank.
-                    If Len(forseg) < 19 Then
-                        forseg = forseg.PadRight(19)
+                    If Len(foregaende) < 19 Then
+                        foregaende = foregaende.PadRight(19)
                     End If
                     ' This keeps the text after the 18-character prefix "Nästa verifnummer ". For
                     ' example, "Nästa verifnummer A1" (20 characters) gives Right(…, 2), which is
                     ' "A1".
-                    MDlib.rid(l) = MDlib.BLANKBORT(VB.Right(forseg, Len(forseg) - 18))
-                    dummy = MDlib.rid(l)
+                    MDlib.rid(l) = MDlib.BLANKBORT(VB.Right(foregaende, Len(foregaende) - 18))
                     l = l + 1
 
                 End If

@@ -179,7 +179,7 @@ Partial Public Class RedrapportF
     ''' preview. The fiscal year's dates are read again first, as other forms move them.</summary>
     Private Sub Utskrift(ByVal typ As String, ByVal doc As Printing.PrintDocument)
         utskrifttyp = typ
-        dummy = getnummer("Kolla", "Nästa verifnummer " & rakenskapID)
+        getnummer("Kolla", "Nästa verifnummer " & rakenskapID)
         If PDFCB.Checked Then
             doc.PrinterSettings.PrinterName = pdfpr
         Else
@@ -282,8 +282,8 @@ Partial Public Class RedrapportF
     Private Function Dagbokrader() As List(Of Object())
         Dim rader As New List(Of Object())
         currentverif = ""
-        dummyc = 0
-        dummyd = 0
+        summadebet = 0
+        summakredit = 0
         For Each rad As DataRow In Hamta("SELECT * FROM dagbok WHERE clientid = ? AND rakenskapid = ? AND verifnummer >= ? AND verifnummer <= ? ORDER BY " &
                                          If(DatumOrdRB.Checked, "datum, ", "") & "verifnummer, id", KlientID, rakenskapID, DBfromTB.Text, DBTomTB.Text).Rows
             vverifnr = rad("verifnummer").ToString()
@@ -292,11 +292,11 @@ Partial Public Class RedrapportF
                 currentverif = vverifnr
             End If
             vkonto = nullhantering(rad("kontonummer"), "S")
-            dummyb = nullhantering(rad("belopp"), "T")
-            If dummyb > 0 Then dummyc = avrund100(dummyc + dummyb) Else dummyd = avrund100(dummyd + dummyb)
-            rader.Add(Debetkredit(SmallFontR, dummyb, 90, vkonto, 150, getkontot(vkonto)))
+            radbelopp = nullhantering(rad("belopp"), "T")
+            If radbelopp > 0 Then summadebet = avrund100(summadebet + radbelopp) Else summakredit = avrund100(summakredit + radbelopp)
+            rader.Add(Debetkredit(SmallFontR, radbelopp, 90, vkonto, 150, getkontot(vkonto)))
         Next
-        rader.Add({SmallFontB, 150, "Summa", 430, Belopp(dummyc), 530, Belopp(dummyd)})
+        rader.Add({SmallFontB, 150, "Summa", 430, Belopp(summadebet), 530, Belopp(summakredit)})
         Return rader
     End Function
 

@@ -31,10 +31,9 @@ Partial Public Class RedrapportF
     Private pagenr As Integer
     Private vtimestamp As String
     Private vverifnr As String
-    Private dummy As String
     Private vvkonto As String
     Private vkonto As String
-    Private dummyb As Double
+    Private radbelopp As Double
     Private rkontogruppC As String
     Private resultat As Double
     Private summagrupp As Double
@@ -55,8 +54,8 @@ Partial Public Class RedrapportF
     ''' </summary>
     Private kontona(350, 3) As String
     Private quit As String
-    Private dummyc As Double
-    Private dummyd As Double
+    Private summadebet As Double
+    Private summakredit As Double
     Private summagrupp2 As Double
     Private summagrupp3 As Double
     Private resultat2 As Double
