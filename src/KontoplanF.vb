@@ -155,15 +155,14 @@ Public Class KontoplanF
         ds.AcceptChanges()
         Dim x As Integer
         Dim kontogrupp As String
-        Dim ms As String
-        Dim namn As String
+        Dim kontonr As String
         ' After the table is saved, every row's account group is recomputed from its number and
         ' written with a separate UPDATE and connection. The grid keeps showing the groups as
         ' loaded, and the printout reads them from the grid, until the year is reloaded.
         For x = 0 To DataGridView1.RowCount - 1
-            ms = DataGridView1.Rows(x).Cells(3).Value
-            kontogrupp = Getkontogrupp(ms)
-            namn = Sparakontogrupp(kontogrupp, ms)
+            kontonr = DataGridView1.Rows(x).Cells(3).Value
+            kontogrupp = Getkontogrupp(kontonr)
+            Sparakontogrupp(kontogrupp, kontonr)
         Next x
         Me.Cursor = System.Windows.Forms.Cursors.Arrow
 
@@ -274,8 +273,6 @@ Public Class KontoplanF
         objConn = New OdbcConnection(strConnection)
         objConn.Open()
         Dim strq As String
-        Dim kid As String = ""
-        Dim kdat As String = ""
 
         strq = "Update Kontoplan "
         strq = strq + "SET  kontogrupp = ?"
@@ -331,11 +328,9 @@ Public Class KontoplanF
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
 
         MDlib.sidskala(e, PrintDocument1)
-        Dim p12Font As Font = New Font("Arial", 12, FontStyle.Regular)
         Dim x As Integer
         Dim i As Integer
         Dim yPos As Integer = e.MarginBounds.Top
-        Dim format As New StringFormat()
         Dim kontonr As String
         Dim kontonamn As String
         Dim groupname As String = ""
@@ -369,7 +364,6 @@ Public Class KontoplanF
                 yPos = yPos + 20
                 oldgroupname = groupname
                 e.Graphics.DrawString(groupname, MDlib.SmallFontB, MDlib.BlackBrush, 42, yPos)
-                oldgroupname = groupname
                 yPos = yPos + 20
             End If
             e.Graphics.DrawString(kontonr, MDlib.SmallFontR, MDlib.BlackBrush, 42, yPos)
@@ -465,11 +459,8 @@ Public Class KontoplanF
     Public Function Kontroleradagboken(ByVal dbkonto As String)
         Dim r As Object
 
-        Dim no As Integer = 0
         Dim strConnection As String
         Dim strc As String
-
-        Dim nsum(10) As Double
 
         strConnection = "DSN=" + MDlib.odbcsourcer + "; Database=" + MDlib.databasnamn + ";Uid=v2000;Pwd=" + MDlib.odbclosen
         Dim objConn As OdbcConnection
@@ -485,8 +476,6 @@ Public Class KontoplanF
         cmd.Parameters.AddWithValue("rakenskapid", MDlib.rakenskapID & "")
         cmd.Parameters.AddWithValue("clientid", MDlib.KlientID & "")
         Dim dr As OdbcDataReader = cmd.ExecuteReader(CommandBehavior.CloseConnection)
-        r = "Yes"
-
         dr.Read()
         If dr.HasRows Then
             r = "Ej OK"
@@ -524,7 +513,6 @@ Public Class KontoplanF
 
         Dim strq As String
         Dim r As String
-        Dim s As String
         Dim p As Integer = 0
 
         ' Index 0 is cleared too, so a client without series leaves no year of another client.
@@ -561,7 +549,6 @@ Public Class KontoplanF
                         End If
 
                         MDlib.rid(p) = MDlib.BLANKBORT(Strings.Right(r, Len(r) - 18))
-                        s = MDlib.rid(p)
                         p = p + 1
                     End If
                 End If
