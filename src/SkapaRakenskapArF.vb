@@ -65,7 +65,6 @@ Public Class SkapaRakenskapArF
     Sub infogakonto()
         Dim myConnection As OdbcConnection
         Dim cSQLString As String
-        Dim cValue As String
         Dim connStr As String = "DSN=" & odbcsourcer & "; Database=" & databasnamn & ";Uid=v2000;Pwd=" & odbclosen
 
         myConnection = New OdbcConnection(connStr)
@@ -117,7 +116,6 @@ Public Class SkapaRakenskapArF
                 f1 += "Momstyp,"
                 ' Columns 5 to 19 go into the SQL text through kommatillpunkt and add no entry to p.
                 ' ODBC binds ? by position, so every other ? must stay in the same order as p.Add.
-                cValue = kommatillpunkt(Kontona(x, 5))
                 v1 = v1 + kommatillpunkt(Kontona(x, 5)) + ","
                 f1 += "Kalkyl,"
                 v1 = v1 + kommatillpunkt(Kontona(x, 6)) + ","
@@ -207,8 +205,8 @@ Public Class SkapaRakenskapArF
                 Kontona(l, 2) = nullhantering(myReader.Item("kontonamn"), "S")
                 Kontona(l, 3) = nullhantering(myReader.Item("Kontogrupp"), "S")
                 Kontona(l, 4) = nullhantering(myReader.Item("Undergrupp"), "S")
-                Kontona(l, 5) = CStr(nullhantering(myReader.Item("Momstyp"), "T"))
-                Kontona(l, 6) = CStr(nullhantering(myReader.Item("Kalkyl"), "T"))
+                Kontona(l, 5) = nullhantering(myReader.Item("Momstyp"), "T")
+                Kontona(l, 6) = nullhantering(myReader.Item("Kalkyl"), "T")
                 Kontona(l, 7) = nullhantering(myReader.Item("Ingaendebalans"), "T")
                 Kontona(l, 8) = nullhantering(myReader.Item("Janbudget"), "T")
                 Kontona(l, 9) = nullhantering(myReader.Item("Febbudget"), "T")
